@@ -1,0 +1,61 @@
+Partial Class Formulario
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Creador As System.Windows.Forms.TextBox
+    Friend WithEvents Proyecto As System.Windows.Forms.TextBox
+    Friend WithEvents Label1_2 As System.Windows.Forms.Label
+    Friend WithEvents ComboCodeLevel As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox_SigmaE As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_SigmaMax As System.Windows.Forms.TextBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents GroupBox_List_Archivos As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBox_Pond_Archio As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Pond_Fact As System.Windows.Forms.TextBox
+    Friend WithEvents Button_Pond_Calc As System.Windows.Forms.Button
+    Friend WithEvents ListBox_Archivos As System.Windows.Forms.ListBox
+    Friend WithEvents Button_Elimina_ArchPond As System.Windows.Forms.Button
+    Friend WithEvents GroupBox_Inunda_hum As System.Windows.Forms.GroupBox
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Inunda_Vict As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Inunda_Vict As System.Windows.Forms.HScrollBar
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Inunda_desv As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Inunda_AM_desv As System.Windows.Forms.HScrollBar
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Inunda_ProfMed As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Inunda_AM_Med As System.Windows.Forms.HScrollBar
+    Friend WithEvents GroupBox_Tephra_hum As System.Windows.Forms.GroupBox
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Tephra_Herid As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Tephra_Herid As System.Windows.Forms.HScrollBar
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Tephra_Vict As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Tephra_Vict As System.Windows.Forms.HScrollBar
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Tephra_Ocup As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Tephra_Ocup As System.Windows.Forms.HScrollBar
+    Friend WithEvents GroupBox_Sismo_hum As System.Windows.Forms.GroupBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Sismo_Vict As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Hum_Sismo_victimas As System.Windows.Forms.HScrollBar
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Sismo_Atrapados As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Hum_Sismo_atrapados As System.Windows.Forms.HScrollBar
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Sismo_FcDesv As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Hum_Sismo_desv As System.Windows.Forms.HScrollBar
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Sismo_FcMedia As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_Hum_Sismo_med As System.Windows.Forms.HScrollBar
+    Friend WithEvents GroupBox_FlujoViento_hum As System.Windows.Forms.GroupBox
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_FlujoViento_Victimas As System.Windows.Forms.TextBox
+    Friend WithEvents HScrollBar_FlujoViento_Victimas As System.Windows.Forms.HScrollBar
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_FlujoViento_heridos As System.Windows.Forms.TextBox
+
+End Class

@@ -1,0 +1,326 @@
+Option Strict Off
+Option Explicit On
+
+Imports VB = Microsoft.VisualBasic
+Imports System.IO
+Imports System.Math
+Imports vtchart = AxVtChart.AxVtChart
+Imports Microsoft.Office.Interop
+
+
+Partial Public Class Formulario
+  Inherits System.Windows.Forms.Form
+
+  ''' <summary>
+  ''' Binds F1 help on each control to a topic id in Manual.chm, which is looked up in the
+  ''' application folder. Controls that share a panel share one topic id.
+  ''' </summary>
+  Private Sub Ayuda()
+    hp.HelpNamespace = My.Application.Info.DirectoryPath & "\Manual.chm"
+    hp.SetHelpKeyword(ComboAmenaza, CStr(5001))
+    hp.SetHelpNavigator(ComboAmenaza, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(ComboCodeLevel, CStr(5003))
+    hp.SetHelpNavigator(ComboCodeLevel, HelpNavigator.TopicId)
+
+    hp.SetHelpKeyword(ComboCurvas, CStr(5002))
+    hp.SetHelpNavigator(ComboCurvas, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(ComboCurvas2, CStr(5002))
+    hp.SetHelpNavigator(ComboCurvas2, HelpNavigator.TopicId)
+
+    hp.SetHelpKeyword(TextBox_SigmaE, CStr(3002))
+    hp.SetHelpNavigator(TextBox_SigmaE, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_SigmaMax, CStr(3002))
+    hp.SetHelpNavigator(TextBox_SigmaMax, HelpNavigator.TopicId)
+
+    hp.SetHelpKeyword(ComboBox_Intensidad, CStr(11005))
+    hp.SetHelpNavigator(ComboBox_Intensidad, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(ComboBox_Unidad, CStr(11007))
+    hp.SetHelpNavigator(ComboBox_Unidad, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_vul_miu_fis, CStr(3002))
+    hp.SetHelpNavigator(TextBox_vul_miu_fis, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_vul_beta_fis, CStr(3002))
+    hp.SetHelpNavigator(TextBox_vul_beta_fis, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_vul_miu_hum, CStr(3002))
+    hp.SetHelpNavigator(TextBox_vul_miu_hum, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_vul_beta_hum, CStr(3002))
+    hp.SetHelpNavigator(TextBox_vul_beta_hum, HelpNavigator.TopicId)
+
+    hp.SetHelpKeyword(TextBox_Miranda_a, CStr(13000))
+    hp.SetHelpNavigator(TextBox_Miranda_a, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Miranda_alpha, CStr(13000))
+    hp.SetHelpNavigator(TextBox_Miranda_alpha, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Miranda_b1, CStr(13000))
+    hp.SetHelpNavigator(TextBox_Miranda_b1, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Miranda_b2, CStr(13000))
+    hp.SetHelpNavigator(TextBox_Miranda_b2, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Miranda_b3, CStr(13000))
+    hp.SetHelpNavigator(TextBox_Miranda_b3, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Miranda_Te, CStr(13000))
+    hp.SetHelpNavigator(TextBox_Miranda_Te, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Miranda_miu, CStr(13000))
+    hp.SetHelpNavigator(TextBox_Miranda_miu, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Miranda_Npisos, CStr(13000))
+    hp.SetHelpNavigator(TextBox_Miranda_Npisos, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Miranda_AltPiso, CStr(13000))
+    hp.SetHelpNavigator(TextBox_Miranda_AltPiso, HelpNavigator.TopicId)
+
+    hp.SetHelpKeyword(TextBox_Capa_a1, CStr(8002))
+    hp.SetHelpNavigator(TextBox_Capa_a1, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Capa_a2, CStr(8002))
+    hp.SetHelpNavigator(TextBox_Capa_a2, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Capa_Cs, CStr(8002))
+    hp.SetHelpNavigator(TextBox_Capa_Cs, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Capa_g, CStr(8002))
+    hp.SetHelpNavigator(TextBox_Capa_g, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Capa_l, CStr(8002))
+    hp.SetHelpNavigator(TextBox_Capa_l, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Capa_m, CStr(8002))
+    hp.SetHelpNavigator(TextBox_Capa_m, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Capa_H, CStr(8002))
+    hp.SetHelpNavigator(TextBox_Capa_H, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Capa_Te, CStr(8002))
+    hp.SetHelpNavigator(TextBox_Capa_Te, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(ComboBox_Capa_und, CStr(8002))
+    hp.SetHelpNavigator(ComboBox_Capa_und, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Capa_Dp, CStr(8001))
+    hp.SetHelpNavigator(TextBox_Capa_Dp, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Capa_Du, CStr(8002))
+    hp.SetHelpNavigator(TextBox_Capa_Du, HelpNavigator.TopicId)
+
+    hp.SetHelpKeyword(TextBox_Sismo_FcMedia, CStr(9002))
+    hp.SetHelpNavigator(TextBox_Sismo_FcMedia, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Sismo_FcDesv, CStr(9002))
+    hp.SetHelpNavigator(TextBox_Sismo_FcDesv, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Sismo_Atrapados, CStr(9002))
+    hp.SetHelpNavigator(TextBox_Sismo_Atrapados, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Sismo_Vict, CStr(9002))
+    hp.SetHelpNavigator(TextBox_Sismo_Vict, HelpNavigator.TopicId)
+
+
+    hp.SetHelpKeyword(TextBox_Inund_Npisos, CStr(10002))
+    hp.SetHelpNavigator(TextBox_Inund_Npisos, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Inund_Dh, CStr(10002))
+    hp.SetHelpNavigator(TextBox_Inund_Dh, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Inund_IntMed, CStr(10002))
+    hp.SetHelpNavigator(TextBox_Inund_IntMed, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Inund_DañoMed, CStr(10002))
+    hp.SetHelpNavigator(TextBox_Inund_DañoMed, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Inund_Curv, CStr(10002))
+    hp.SetHelpNavigator(TextBox_Inund_Curv, HelpNavigator.TopicId)
+
+    hp.SetHelpKeyword(TextBox_Inunda_ProfMed, CStr(10001))
+    hp.SetHelpNavigator(TextBox_Inunda_ProfMed, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Inunda_desv, CStr(10001))
+    hp.SetHelpNavigator(TextBox_Inunda_desv, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Inunda_Vict, CStr(10001))
+    hp.SetHelpNavigator(TextBox_Inunda_Vict, HelpNavigator.TopicId)
+
+
+    hp.SetHelpKeyword(TextBox_Viento_g, CStr(12001))
+    hp.SetHelpNavigator(TextBox_Viento_g, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Viento_b, CStr(12001))
+    hp.SetHelpNavigator(TextBox_Viento_b, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Viento_Curv, CStr(12001))
+    hp.SetHelpNavigator(TextBox_Viento_Curv, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_Viento_ro, CStr(12001))
+    hp.SetHelpNavigator(TextBox_Viento_ro, HelpNavigator.TopicId)
+
+    hp.SetHelpKeyword(TextBox_FlujoViento_heridos, CStr(12002))
+    hp.SetHelpNavigator(TextBox_FlujoViento_heridos, HelpNavigator.TopicId)
+    hp.SetHelpKeyword(TextBox_FlujoViento_Victimas, CStr(12002))
+    hp.SetHelpNavigator(TextBox_FlujoViento_Victimas, HelpNavigator.TopicId)
+
+  End Sub
+
+  ''' <summary>
+  ''' Choosing a root directory refreshes only the subfolder list. The file list is refreshed on
+  ''' Enter or on a folder click.
+  ''' </summary>
+  Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
+    TextBoxDir.Text = CStr(ComboBox3.SelectedItem)
+    ListBox8.Items.Clear()
+    ListBox8.Items.AddRange(listado.CargaListaDir(TextBoxDir.Text))
+  End Sub
+
+  Private Sub TexBox_dir_archivo(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxDir.KeyDown
+    ' Only Enter applies the typed directory, so editing the text does not list folders on every
+    ' keystroke.
+    If Not e.KeyValue = Keys.Enter Then Exit Sub
+    ' Forces a trailing "\" because subfolder and file names are later appended straight onto this
+    ' text.
+    TextBoxDir.Text = CStr(IIf(VB.Right(TextBoxDir.Text, 1) = "\", TextBoxDir.Text, TextBoxDir.Text & "\"))
+    ListBox8.Items.Clear()
+    ListBox8.Items.AddRange(listado.CargaListaDir(TextBoxDir.Text))
+    ListBox7.Items.Clear()
+    ListBox7.Items.AddRange(listado.CargaListaFiles(TextBoxDir.Text, "fvu"))
+    ' The list is disabled when its first entry is the placeholder text, so the placeholder cannot
+    ' be clicked and loaded as a file.
+    ListBox7.Enabled = CBool(IIf(ListBox7.Items(0) = "Lista Archivos *.fvu", False, True))
+  End Sub
+
+  Private Sub Lista_Directorios_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox8.Click
+    ' Descends one level by appending the clicked subfolder. This relies on the text already
+    ' ending in "\", and the added "\" keeps that true for the next click.
+    TextBoxDir.Text = CStr(TextBoxDir.Text + ListBox8.SelectedItem + "\")
+    ListBox8.Items.Clear()
+    ListBox8.Items.AddRange(listado.CargaListaDir(TextBoxDir.Text))
+    ListBox7.Items.Clear()
+    ListBox7.Items.AddRange(listado.CargaListaFiles(TextBoxDir.Text, "fvu"))
+    ListBox7.Enabled = CBool(IIf(ListBox7.Items(0) = "Lista Archivos *.fvu", False, True))
+  End Sub
+
+  Private Sub Lista_Archivos_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox7.Click
+    Dim pondera As Boolean = True
+    ' While the weighting button is disabled, a click loads and shows the curve. Otherwise the
+    ' click only queues the file for weighting.
+    If Not ToolStripButton_pondera.Enabled Then
+      Dim archivo As New ArchivosASCII
+      archivo.Lee_archivo(curva, TextBoxDir.Text + ListBox7.SelectedItem)
+      curva.NoPuntos = curva.NoPuntos
+      curva.delta = curva.delta
+      ' The stored values are used directly as list indices, so the combo item order must match
+      ' the values written in the file.
+      ComboBox_Intensidad.SelectedIndex = curva.intensidad
+      ComboBox_Unidad.SelectedIndex = curva.unidades
+      If curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos Then
+        GroupBoxSismo.Visible = False
+        GroupBoxVul.Visible = True
+        TabControl_Vul_puntos.Visible = True 'groupbox para poner pestañas: patrimonio sociedad...
+        GroupBox_Ajusta.Visible = True
+        GroupBox_Ajusta.Left = 844
+        GroupBox_Inunda_fis.Visible = False
+        GroupBox_Viento_fis.Visible = False
+        GroupBox_Flujos_fis.Visible = False
+        GroupBox_Tephra_fis.Visible = False
+
+        Dim curv_vul_fis(,) As Single = curva.result("Curv_Vul_Fis")
+        Dim curv_vul_hum(,) As Single = curva.result("Curv_Vul_Hum")
+        ' The first tab shows the physical curve and any other tab shows the human one.
+        GraficaVul.ChartData = IIf(TabControl_Vul_puntos.SelectedIndex = 0, curv_vul_fis, curv_vul_hum)
+        GroupBox_grafica_vul.Visible = True
+        GroupBox_grafica_vul.Left = 431
+        GroupBox_vul_puntos.Visible = True
+        Button_Ajuste_desv.Visible = False
+        'Muestra en las text box los datos de la curva
+        TextBox_vul_puntos_NoPuntos.Text = CStr(curva.NoPuntos)
+        TextBox_vul_puntos_deltaInt.Text = CStr(curva.delta)
+        DataGridView_vul_puntos_fis.Rows.Clear()
+        DataGridView_vul_puntos_hum.Rows.Clear()
+        ' Only columns 0, 1 and 3 of each point are shown, rounded to three decimals for display
+        ' only.
+        For i As Integer = 0 To UBound(curv_vul_fis)
+          DataGridView_vul_puntos_fis.Rows.Add(Round(curv_vul_fis(i, 0), 3), Round(curv_vul_fis(i, 1), 3), Round(curv_vul_fis(i, 3), 3))
+        Next
+
+        For i As Integer = 0 To UBound(curv_vul_hum)
+          DataGridView_vul_puntos_hum.Rows.Add(Round(curv_vul_hum(i, 0), 3), Round(curv_vul_hum(i, 1), 3), Round(curv_vul_hum(i, 3), 3))
+        Next
+
+      Else 'no es por puntos
+        ' The earthquake panel appears only for earthquake curves other than Vulnerabilidad_1. The
+        ' next line shows the vulnerability panel in exactly the opposite case.
+        GroupBoxSismo.Visible = IIf((curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And curva.TipoCurva <> CurvaVul.Tipo_Curva.Vulnerabilidad_1), True, False)
+        GroupBoxVul.Visible = IIf((curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And curva.TipoCurva <> CurvaVul.Tipo_Curva.Vulnerabilidad_1), False, True)
+        GroupBox_vul_puntos.Visible = False
+        GroupBox_grafica_vul.Visible = True
+
+        Select Case curva.TipoAmenaza
+          Case CurvaVul.Tipo_Amenaza.Sismo
+            Select Case curva.TipoCurva
+              Case CurvaVul.Tipo_Curva.Capacidad
+                Sismo_capacidad()
+              Case CurvaVul.Tipo_Curva.generica
+                Vulnerabilidad()
+            End Select
+          Case CurvaVul.Tipo_Amenaza.Inundacion
+            inundacion()
+          Case CurvaVul.Tipo_Amenaza.Viento
+            Vulnerabilidad()
+          Case CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
+            Vulnerabilidad()
+          Case CurvaVul.Tipo_Amenaza.Tephra
+            Vulnerabilidad()
+          Case CurvaVul.Tipo_Amenaza.Tsunami
+
+        End Select
+        ' The physical vulnerability panel is shown for generic curves and both vulnerability
+        ' types, whatever the hazard.
+        GroupBox_vul_fis.Visible = IIf((curva.TipoCurva = CurvaVul.Tipo_Curva.generica Or _
+          (curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1 Or _
+          curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_2)), True, False)
+        GroupBox_Inunda_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion, True, False)
+        GroupBox_Viento_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento, True, False)
+        GroupBox_Flujos_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos, True, False)
+
+      End If
+      Nombre_Curva.Text = curva.NombreCurva
+      Desc_Curva.Text = curva.descripcion
+      Creador.Text = curva.creador
+      Proyecto.Text = curva.proyecto
+      Fecha.Value = curva.fecha
+    Else 'pondera una curva
+      If ToolStripButton_pondera.Enabled = pondera Then
+        ' A weighting entry is "factor,file name,directory" and starts with factor 0.0.
+        ' Lista_Archivos_Pondera_SelectedIndexChanged splits it back apart by comma position.
+        Dim str As String = "0.0," + ListBox7.SelectedItem + "," + TextBoxDir.Text
+        ListBox_Archivos.Items.Add(str)
+      End If
+
+    End If
+  End Sub
+
+  Private Sub Lista_Archivos_Pondera_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox_Archivos.SelectedIndexChanged
+    Dim archivo As New ArchivosASCII
+    Dim file As String = ListBox_Archivos.SelectedItem
+    ' SelectedItem is Nothing when the selection is cleared, and the substring parsing below would
+    ' then fail.
+    If file = Nothing Then Exit Sub
+    ' The weighting factor is the text before the first comma.
+    TextBox_Pond_Fact.Text = file.Substring(0, file.IndexOf(","))
+    ' The file name is the text between the first and second commas. Parsing splits only at those
+    ' two commas, so a comma in the file name shifts the fields, while the directory after them
+    ' may hold commas.
+    TextBox_Pond_Archio.Text = file.Substring(file.IndexOf(",") + 1, file.IndexOf(",", file.IndexOf(",") + 1) - file.IndexOf(",") - 1)
+    ' Rebuilds the path as directory plus file name. For "0.0,a.fvu,C:\c\" this gives
+    ' "C:\c\a.fvu", so the stored directory must end in "\".
+    archivo.Lee_archivo(curva, file.Substring(file.IndexOf(",", file.IndexOf(",") + 1) + 1) + file.Substring(file.IndexOf(",") + 1, file.IndexOf(",", file.IndexOf(",") + 1) - file.IndexOf(",") - 1))
+    Select Case curva.TipoAmenaza
+      Case CurvaVul.Tipo_Amenaza.Sismo
+        Select Case curva.TipoCurva
+          Case CurvaVul.Tipo_Curva.Capacidad
+            Sismo_capacidad()
+            ' IIf evaluates both arguments, so both the physical and human results are fetched
+            ' before one is charted.
+            GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked = True, curva.result("curva_capa_vulnerabilidad_fis"), curva.result("curva_capa_vulnerabilidad_hum"))
+          Case CurvaVul.Tipo_Curva.Fragilidad
+          Case CurvaVul.Tipo_Curva.Por_puntos
+          Case CurvaVul.Tipo_Curva.Tephra
+          Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.generica
+            Vulnerabilidad()
+            GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked = True, curva.result("curva_vulnerabilidad_fis"), curva.result("curva_vulnerabilidad_hum"))
+        End Select
+
+
+      Case CurvaVul.Tipo_Amenaza.Inundacion
+
+      Case CurvaVul.Tipo_Amenaza.Viento
+
+      Case CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
+      Case CurvaVul.Tipo_Amenaza.Tephra
+      Case CurvaVul.Tipo_Amenaza.Tsunami
+    End Select
+    ' The factor becomes editable only once an entry has been selected and loaded.
+    TextBox_Pond_Fact.Enabled = True
+
+  End Sub
+
+  Private Sub ComboCodeLevel_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboCodeLevel.SelectedIndexChanged
+
+    ' The code level is the first character of the selected item. It must be set before
+    ' calcula_curvas so the recalculation uses it.
+    curva.code = Mid(ComboCodeLevel.SelectedItem, 1, 1)
+    GroupBox_grafica_vul.Visible = True
+    calcula_curvas()
+  End Sub
+
+End Class
