@@ -30,7 +30,7 @@ Public Class ArchivosASCII
             Case CurvaVul.Tipo_Amenaza.Sismo
 
                 Select Case curva.TipoCurva
-                    Case CurvaVul.Tipo_Curva.Por_capas
+                    Case CurvaVul.Tipo_Curva.Capacidad
                         'Capa Vulnerabilidad Fisica y Humana
                         Dim datos_fis(,), datos_hum(,) As Single
                         Dim param_capa, param_hum As Collection
@@ -121,7 +121,7 @@ Public Class ArchivosASCII
                         archivo.WriteLine("Miranda_Miu: " & curva.parametros.Item("param_miranda").Item("m").ToString)
 
                     ' Both curve types share one layout and the same param_vul keys.
-                    Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.Vulnerabilidad_4
+                    Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.Vulnerabilidad_2
                         'Curva de Vulnerabilidad Sismo
                         Dim param_vul As Collection
 
@@ -235,7 +235,7 @@ Public Class ArchivosASCII
                 archivo.WriteLine("Max_hum(%): " & param_inunda("daño_hum_max").ToString)
 
             ' This generic layout covers every other hazard: the curva_vulnerabilidad tables plus
-            ' six param_vul values. Lee_archivo expects it for volcanic activity, hurricane,
+            ' six param_vul values. Lee_archivo expects it for pyroclastic flows, ash, wind,
             ' tsunami and landslide.
             Case Else
 
@@ -438,7 +438,7 @@ Public Class ArchivosASCII
         Select Case curva.TipoAmenaza
             Case CurvaVul.Tipo_Amenaza.Sismo 'Sismo
                 Select Case curva.TipoCurva
-                    Case CurvaVul.Tipo_Curva.Por_capas
+                    Case CurvaVul.Tipo_Curva.Capacidad
                         'Parametros de la curva por capas
                         param_capa = New Collection
                         param_hum = New Collection
@@ -501,7 +501,7 @@ Public Class ArchivosASCII
 
                     ' These values are stored as Single, while the layer and flood parameters are
                     ' read as Double.
-                    Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.Vulnerabilidad_4
+                    Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.Vulnerabilidad_2
                         'Parametros Curva vulnerabilidad
 
                         param_vul = New Collection
@@ -554,7 +554,7 @@ Public Class ArchivosASCII
                 If curva.parametros.Contains("param_inunda") Then curva.parametros.Remove("param_inunda")
                 curva.parametros.Add(param_inunda, "param_inunda")
 
-            Case CurvaVul.Tipo_Amenaza.Actividad_Volcanica, CurvaVul.Tipo_Amenaza.Huracan
+            Case CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos, CurvaVul.Tipo_Amenaza.Lluvia_Cenizas, CurvaVul.Tipo_Amenaza.Viento
                 'Parametros Curvas vulnerabilidad
 
                 param_vul = New Collection
@@ -575,7 +575,7 @@ Public Class ArchivosASCII
                 If curva.parametros.Contains("param_vul") Then curva.parametros.Remove("param_vul")
                 curva.parametros.Add(param_vul, "param_vul")
 
-            Case CurvaVul.Tipo_Amenaza.Maremoto
+            Case CurvaVul.Tipo_Amenaza.Tsunami
                 'Parametros Curvas vulnerabilidad
 
                 param_vul = New Collection

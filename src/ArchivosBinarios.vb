@@ -78,10 +78,10 @@ Public Class ArchivosBinarios
         Dim flujo_lec As System.IO.BinaryReader = New System.IO.BinaryReader(archivo)
 
         Select Case curva.TipoAmenaza
-            Case CurvaVul.Tipo_Amenaza.capa_de_agua
+            Case CurvaVul.Tipo_Amenaza.Sismo
                 'captura parametros de capa
                 Select Case curva.TipoCurva
-                    Case CurvaVul.Tipo_Curva.vul_fisica
+                    Case CurvaVul.Tipo_Curva.Capacidad
                         ' 328 = 2 + 2 + 20 + 100 + 22 + 100 + 50 + 8 + 2 + 2 + 20, the end of the
                         ' code field.
                         flujo_lec.ReadBytes(328)
@@ -116,7 +116,7 @@ Public Class ArchivosBinarios
                         curva.parametros.Add(listaSisHum, "param_sismo_hum")
 
 
-                    Case CurvaVul.Tipo_Curva.vul_frag
+                    Case CurvaVul.Tipo_Curva.Fragilidad
                         flujo_lec.ReadBytes(328)
 
                         ' Read row by row into indices 1 to 3 and 1 to 4; row 0 and column 0 stay
@@ -146,7 +146,7 @@ Public Class ArchivosBinarios
                         If curva.parametros.Contains("param_sismo_hum") Then curva.parametros.Remove("param_sismo_hum")
                         curva.parametros.Add(listaSisHum, "param_sismo_hum")
 
-                    Case CurvaVul.Tipo_Curva.vul_daño_material
+                    Case CurvaVul.Tipo_Curva.Daño
 
                         flujo_lec.ReadBytes(328)
                         ' Only indices 1 to 4 are filled on read; index 0 stays zero.
@@ -202,7 +202,7 @@ Public Class ArchivosBinarios
 
 
             ' Both wind types share one layout and one key.
-            Case CurvaVul.Tipo_Amenaza.vientoBrisa, CurvaVul.Tipo_Amenaza.vientoGradiente
+            Case CurvaVul.Tipo_Amenaza.Viento, CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
 
                 flujo_lec.ReadBytes(328)
                 Dim listaFinalViento As Collection = New Collection
@@ -216,7 +216,7 @@ Public Class ArchivosBinarios
                 If curva.parametros.Contains("param_viento_flujo") Then curva.parametros.Remove("param_viento_flujo")
                 curva.parametros.Add(listaFinalViento, "param_viento_flujo")
 
-            Case CurvaVul.Tipo_Amenaza.ceniza
+            Case CurvaVul.Tipo_Amenaza.Lluvia_Cenizas
 
                 flujo_lec.ReadBytes(328)
                 Dim listaFinalCeniza As Collection = New Collection
@@ -364,10 +364,10 @@ Public Class ArchivosBinarios
         flujo_esc.Seek(328, IO.SeekOrigin.Begin)
 
         Select Case curva.TipoAmenaza
-            Case CurvaVul.Tipo_Amenaza.capa_de_agua
+            Case CurvaVul.Tipo_Amenaza.Sismo
                 'captura parametros de capa
                 Select Case curva.TipoCurva
-                    Case CurvaVul.Tipo_Curva.vul_fisica
+                    Case CurvaVul.Tipo_Curva.Capacidad
                         ' Collection.Item throws if a key is missing. The keys must match the ones
                         ' LeeParametros stores.
                         Dim listaParametros As Collection = curva.parametros.Item("param_capa")
@@ -395,7 +395,7 @@ Public Class ArchivosBinarios
                         flujo_esc.Write(CSng(listaSisHum.Item("atrapados")))
                         flujo_esc.Write(CSng(listaSisHum.Item("victimas")))
 
-                    Case CurvaVul.Tipo_Curva.vul_frag
+                    Case CurvaVul.Tipo_Curva.Fragilidad
                         Dim MatrizParametros(,) As Double = curva.parametros.Item("param_frag")
                         Dim listaSisHum As Collection = curva.parametros.Item("param_sismo_hum")
 
@@ -418,7 +418,7 @@ Public Class ArchivosBinarios
                         flujo_esc.Write(CSng(listaSisHum.Item("atrapados")))
                         flujo_esc.Write(CSng(listaSisHum.Item("victimas")))
 
-                    Case CurvaVul.Tipo_Curva.vul_daño_material
+                    Case CurvaVul.Tipo_Curva.Daño
                         Dim MatSdDaño() As Double = curva.parametros.Item("MatSdDaño")
 
                         flujo_esc.Write(CSng(MatSdDaño(1)))
@@ -458,7 +458,7 @@ Public Class ArchivosBinarios
                 flujo_esc.Write(CSng(listaParaInund.Item("%_victimas")))
 
 
-            Case CurvaVul.Tipo_Amenaza.vientoBrisa, CurvaVul.Tipo_Amenaza.vientoGradiente
+            Case CurvaVul.Tipo_Amenaza.Viento, CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
 
                 Dim listaParaviento As Collection = curva.parametros.Item("param_viento_flujo")
 
@@ -468,7 +468,7 @@ Public Class ArchivosBinarios
                 flujo_esc.Write(CSng(listaParaviento.Item("%_heridos")))
                 flujo_esc.Write(CSng(listaParaviento.Item("%_victimas")))
 
-            Case CurvaVul.Tipo_Amenaza.ceniza
+            Case CurvaVul.Tipo_Amenaza.Lluvia_Cenizas
 
                 Dim listaParaCeniza As Collection = curva.parametros.Item("param_ceniza")
 
@@ -498,10 +498,10 @@ Public Class ArchivosBinarios
 
         flujo_esc.Seek(402, IO.SeekOrigin.Begin)
         Select Case curva.TipoAmenaza
-            Case CurvaVul.Tipo_Amenaza.capa_de_agua
+            Case CurvaVul.Tipo_Amenaza.Sismo
 
                 Select Case curva.TipoCurva
-                    Case CurvaVul.Tipo_Curva.vul_fisica
+                    Case CurvaVul.Tipo_Curva.Capacidad
                         ' Writing reads hazard-specific result keys, not the Curv_Vul_Fis and
                         ' Curv_Vul_Hum entries that LeePuntos fills, so these keys must be present
                         ' before writing.
@@ -521,7 +521,7 @@ Public Class ArchivosBinarios
                             flujo_esc.Write(CSng(c_efectos_del_agua_hum(ii, 3)))
                         Next
 
-                    Case CurvaVul.Tipo_Curva.vul_daño_material
+                    Case CurvaVul.Tipo_Curva.Daño
 
                         Dim Daño_material_fis(,) As Double = curva.result.Item("curva_daño_vulnerabilidad_fis")
 
@@ -538,7 +538,7 @@ Public Class ArchivosBinarios
                             flujo_esc.Write(CSng(Daño_material_hum(ii, 3)))
                         Next
 
-                    Case CurvaVul.Tipo_Curva.vul_frag
+                    Case CurvaVul.Tipo_Curva.Fragilidad
 
 
                         Dim c_efectos_del_agua_fis(,) As Double = curva.result.Item("curva_frag_vulnerabilidad_fis")
@@ -574,7 +574,7 @@ Public Class ArchivosBinarios
                 Next
 
 
-            Case CurvaVul.Tipo_Amenaza.vientoBrisa
+            Case CurvaVul.Tipo_Amenaza.Viento
 
                 Dim puntosFisica(,) As Double = curva.result.Item("vul_fis_viento_flujo")
 
@@ -591,7 +591,7 @@ Public Class ArchivosBinarios
                 Next
 
 
-            Case CurvaVul.Tipo_Amenaza.ceniza
+            Case CurvaVul.Tipo_Amenaza.Lluvia_Cenizas
                 Dim puntosFisica(,) As Double = curva.result.Item("vul_fis_tephra")
 
                 For ii As Integer = 0 To UBound(puntosFisica)

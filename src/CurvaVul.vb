@@ -13,6 +13,7 @@ Public Class CurvaVul
         Flujos_Piroclasticos = 4
         Lluvia_Cenizas = 5
         Deslizamiento = 6
+        Tsunami = 7
     End Enum
 
     Enum Tipo_Curva

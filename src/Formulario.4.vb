@@ -134,7 +134,8 @@ Partial Public Class Formulario
                             Vulnerabilidad()
                     End Select
                 Case CurvaVul.Tipo_Amenaza.Inundacion
-                    inundacion()
+                    ' A flood curve made in Gráfica mode has no param_inunda.
+                    If .parametros.Contains("param_inunda") Then inundacion()
                     ' Within this branch the hazard is always Inundacion, so only a
                     ' Vulnerabilidad_1 curve also runs Vulnerabilidad.
                     If .TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1 Or .TipoAmenaza = CurvaVul.Tipo_Amenaza.Deslizamiento Then

@@ -197,7 +197,7 @@ Partial Public Class Formulario
     End Sub
 
     Private Sub ToolStripLabel_Acerca_de_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripLabel_Acerca_de.Click
-        Dim Acercade As System.Windows.Forms.Form = My.Forms.AboutBox1
+        Dim Acercade As System.Windows.Forms.Form = My.Forms.Dialog1
         Acercade.ShowDialog()
     End Sub
 

@@ -238,7 +238,7 @@ Partial Public Class Formulario
             Vulnerabilidad()
           Case CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
             Vulnerabilidad()
-          Case CurvaVul.Tipo_Amenaza.Tephra
+          Case CurvaVul.Tipo_Amenaza.Lluvia_Cenizas
             Vulnerabilidad()
           Case CurvaVul.Tipo_Amenaza.Tsunami
 
@@ -294,7 +294,6 @@ Partial Public Class Formulario
             GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked = True, curva.result("curva_capa_vulnerabilidad_fis"), curva.result("curva_capa_vulnerabilidad_hum"))
           Case CurvaVul.Tipo_Curva.Fragilidad
           Case CurvaVul.Tipo_Curva.Por_puntos
-          Case CurvaVul.Tipo_Curva.Tephra
           Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.generica
             Vulnerabilidad()
             GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked = True, curva.result("curva_vulnerabilidad_fis"), curva.result("curva_vulnerabilidad_hum"))
@@ -306,7 +305,7 @@ Partial Public Class Formulario
       Case CurvaVul.Tipo_Amenaza.Viento
 
       Case CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
-      Case CurvaVul.Tipo_Amenaza.Tephra
+      Case CurvaVul.Tipo_Amenaza.Lluvia_Cenizas
       Case CurvaVul.Tipo_Amenaza.Tsunami
     End Select
     ' The factor becomes editable only once an entry has been selected and loaded.

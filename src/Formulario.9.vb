@@ -23,7 +23,7 @@ Partial Public Class Formulario
                     param.Add(IIf(hsc.Name = "HScrollBar_FlujoViento_heridos", e.NewValue / 100, HScrollBar_FlujoViento_heridos.Value / 100), "%_heridos")
                     param.Add(IIf(hsc.Name = "HScrollBar_FlujoViento_Victimas", e.NewValue / 100, HScrollBar_FlujoViento_Victimas.Value / 100), "%_victimas")
                 End If
-            Case CurvaVul.Tipo_Amenaza.Flujo_escombros
+            Case CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
                 param.Add(CDbl(TextBox_Flujo_g.Text), "int_daño_medio")
                 param.Add(CDbl(TextBox_Flujo_ro.Text), "Densidad_aire_flujo")
                 If IsNothing(hsc) Then
@@ -257,7 +257,7 @@ Partial Public Class Formulario
         Select Case curva.TipoAmenaza
             Case CurvaVul.Tipo_Amenaza.Sismo
                 Select Case curva.TipoCurva
-                    Case CurvaVul.Tipo_Curva.Curva
+                    Case CurvaVul.Tipo_Curva.Capacidad
                         ' Setting SelectedIndex again below raises this event once more. This
                         ' comparison stops the repeat because the index then equals
                         ' curva.intensidad.
@@ -272,7 +272,7 @@ Partial Public Class Formulario
                             ComboBox_Unidad.SelectedIndex = curva.unidades
                         End If
                     ' These curve types only record the choice and convert no data.
-                    Case CurvaVul.Tipo_Curva.padre, CurvaVul.Tipo_Curva.padre_vs_hum
+                    Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.Por_puntos
                         curva.intensidad = ComboBox_Intensidad.SelectedIndex
                         curva.unidades = ComboBox_Unidad.SelectedIndex
                 End Select
@@ -280,6 +280,40 @@ Partial Public Class Formulario
                 curva.intensidad = ComboBox_Intensidad.SelectedIndex
                 curva.unidades = ComboBox_Unidad.SelectedIndex
         End Select
+    End Sub
+
+    Private Sub Unidad_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox_Unidad.SelectedIndexChanged
+        ' Only records the unit that Guardar writes; the curve is not converted.
+        curva.unidades = ComboBox_Unidad.SelectedIndex
+    End Sub
+
+    Private Sub TextBox_Puntos_Sigma_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox_NoPuntos.KeyDown, TextBox_delta.KeyDown, TextBox_SigmaE.KeyDown, TextBox_SigmaMax.KeyDown
+        If e.KeyValue = Keys.Enter Then actualiza_Puntos_Sigma(sender)
+    End Sub
+
+    Private Sub TextBox_Puntos_Sigma_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_NoPuntos.LostFocus, TextBox_delta.LostFocus, TextBox_SigmaE.LostFocus, TextBox_SigmaMax.LostFocus
+        actualiza_Puntos_Sigma(sender)
+    End Sub
+
+    ''' <summary>
+    ''' Puts the box's value into the curve and recomputes the curve on show. Before any curve is
+    ''' computed, and for a curve by points, the value is only stored.
+    ''' </summary>
+    Private Sub actualiza_Puntos_Sigma(ByVal Tbox As TextBox)
+        If Tbox.Text = "" Then Exit Sub
+        Dim sigma() As Single = IIf(ToolStripButton_Vul_Fis.Checked, curva.Param_Sigma_fis, curva.Param_Sigma_hum)
+        Select Case Tbox.Name
+            Case "TextBox_NoPuntos"
+                curva.NoPuntos = CInt(Tbox.Text)
+            Case "TextBox_delta"
+                curva.delta = CSng(Tbox.Text)
+            Case "TextBox_SigmaE"
+                sigma(3) = CSng(Tbox.Text)
+            Case "TextBox_SigmaMax"
+                sigma(4) = CSng(Tbox.Text)
+        End Select
+        If curva.result.Count = 0 Or curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos Then Exit Sub
+        calcula_curva()
     End Sub
 
 End Class
