@@ -315,6 +315,8 @@ Partial Public Class Formulario
 
   Private Sub ComboCodeLevel_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboCodeLevel.SelectedIndexChanged
 
+    ' Ponderar clears the combo; that is no choice of a code level.
+    If ComboCodeLevel.SelectedIndex = -1 Then Exit Sub
     ' The code level is the first character of the selected item. It must be set before
     ' calcula_curvas so the recalculation uses it.
     curva.code = Mid(ComboCodeLevel.SelectedItem, 1, 1)

@@ -1,7 +1,5 @@
 Imports TelleLio
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Class ListadosTests
 
     Private Shared Function CarpetaTemporal() As String
