@@ -26,6 +26,8 @@ Public Class ArchivosASCII
 
         ' Lee_archivo skips this line, so it only informs a person reading the file.
         archivo.WriteLine("Amenaza " & curva.TipoAmenaza.ToString)
+        ' A points curve of any hazard is written by its Por_puntos block alone, below.
+        If curva.TipoCurva <> CurvaVul.Tipo_Curva.Por_puntos Then
         Select Case curva.TipoAmenaza
             Case CurvaVul.Tipo_Amenaza.Sismo
 
@@ -69,7 +71,7 @@ Public Class ArchivosASCII
                         ' present so the line count lines up.
                         archivo.WriteLine("***** Datos Curva Vulnerabilidad *****")
                         ' The enum is joined with &, so its numeric value is written first and its
-                        ' name second. Lee_archivo reads back only the one digit right after
+                        ' name second. Lee_archivo reads back the number right after
                         ' "Tipo_Amenaza: ".
                         archivo.WriteLine("Tipo_Amenaza: " & curva.TipoAmenaza & " " & curva.TipoAmenaza.ToString)
                         archivo.WriteLine("Tipo_Curva: " & curva.TipoCurva & " " & curva.TipoCurva.ToString)
@@ -291,9 +293,10 @@ Public Class ArchivosASCII
                 archivo.WriteLine("daño_hum_max: " & param_vul("daño_hum_max").ToString)
 
         End Select
+        End If
 
-        ' For earthquake curves the inner Select has no Por_puntos case, so this block alone
-        ' writes the tables and the data header. No parameter section follows it.
+        ' This block alone writes the tables and the data header of a points curve. No parameter
+        ' section follows it.
         If curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos Then
             'Curva por puntos
             Dim datos_fis(,), datos_hum(,) As Single
@@ -402,12 +405,11 @@ Public Class ArchivosASCII
 
         leer = archivo.ReadLine '***** Datos Curva Vulnerabilidad *****
         leer = archivo.ReadLine 'Amenaza
-        ' Only the single character after the first space is parsed, so "Tipo_Amenaza: 1
-        ' Inundacion" yields 1 and the name after it is ignored. The enum value must stay a single
-        ' digit, 0 to 9, to round-trip.
-        curva.TipoAmenaza = CInt(leer.Substring(leer.IndexOf(" ") + 1, 1))
+        ' The number after the first space is parsed, so "Tipo_Amenaza: 2 Inundacion" yields 2
+        ' and the name after it is ignored; a curve type or unit never chosen is written as -1.
+        curva.TipoAmenaza = CInt(leer.Split(" ")(1))
         leer = archivo.ReadLine 'Curva
-        curva.TipoCurva = CInt(leer.Substring(leer.IndexOf(" ") + 1, 1))
+        curva.TipoCurva = CInt(leer.Split(" ")(1))
         leer = archivo.ReadLine 'Nombre
         ' Everything after the first space is kept, so names that contain spaces survive.
         curva.NombreCurva = leer.Substring(leer.IndexOf(" ") + 1)
@@ -422,9 +424,9 @@ Public Class ArchivosASCII
         ' saved the file.
         curva.fecha = leer.Substring(leer.IndexOf(" ") + 1)
         leer = archivo.ReadLine 'Tipo_Intensidad
-        curva.intensidad = CInt(leer.Substring(leer.IndexOf(" ") + 1, 1))
+        curva.intensidad = CInt(leer.Split(" ")(1))
         leer = archivo.ReadLine 'Unidad
-        curva.unidades = CInt(leer.Substring(leer.IndexOf(" ") + 1, 1))
+        curva.unidades = CInt(leer.Split(" ")(1))
         leer = archivo.ReadLine 'Intensidad_minima
         curva.Int_minima = leer.Substring(leer.IndexOf(" ") + 1)
         leer = archivo.ReadLine 'Delta_Intensidad
@@ -433,8 +435,9 @@ Public Class ArchivosASCII
         curva.NoPuntos = leer.Substring(leer.IndexOf(" ") + 1)
 
         ' This line is the "Parametros Vulnerabilidad" marker. For an earthquake curve whose type
-        ' is not handled below, no parameter lines are read.
+        ' is not handled below, and for a points curve, no parameter lines are read.
         leer = archivo.ReadLine 'Parametros Vulnerabilidad
+        If curva.TipoCurva <> CurvaVul.Tipo_Curva.Por_puntos Then
         Select Case curva.TipoAmenaza
             Case CurvaVul.Tipo_Amenaza.Sismo 'Sismo
                 Select Case curva.TipoCurva
@@ -623,6 +626,7 @@ Public Class ArchivosASCII
                 curva.parametros.Add(param_vul, "param_vul")
 
         End Select
+        End If
 
         archivo.Close()
 

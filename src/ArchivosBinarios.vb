@@ -33,13 +33,13 @@ Public Class ArchivosBinarios
         ' FileMode.Open throws if the file does not exist; each Lee* method opens the file again
         ' and reads from its start.
         Dim archivo As System.IO.FileStream = New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        Dim flujo_lec As System.IO.BinaryReader = New System.IO.BinaryReader(archivo)
+        Dim flujo_lec As System.IO.BinaryReader = New System.IO.BinaryReader(archivo, System.Text.Encoding.GetEncoding("iso-8859-1"))
 
         curva.TipoAmenaza = flujo_lec.ReadInt16
         curva.TipoCurva = flujo_lec.ReadInt16
 
-        ' ReadChars counts characters, not bytes, so these offsets hold only while every character
-        ' takes one byte in the reader's default UTF-8 encoding.
+        ' ReadChars counts characters, not bytes, so the header is read and written in Latin-1,
+        ' where every character takes one byte (a description always holds "Típico").
         curva.NombreCurva = New String(flujo_lec.ReadChars(20))
         ' NombreCurva keeps its space padding; only IdCurva is trimmed.
         curva.IdCurva = Trim(curva.NombreCurva)
@@ -99,7 +99,7 @@ Public Class ArchivosBinarios
                         listaParametros.Add(CDbl(flujo_lec.ReadSingle), "m")
                         listaParametros.Add(CDbl(flujo_lec.ReadSingle), "a1")
                         listaParametros.Add(CDbl(flujo_lec.ReadSingle), "a2")
-                        listaParametros.Add(CDbl(flujo_lec.ReadSingle), "Da_y")
+                        listaParametros.Add(CDbl(flujo_lec.ReadSingle), "Da_p")
                         listaParametros.Add(CDbl(flujo_lec.ReadSingle), "Da_u")
                         listaParametros.Add(CDbl(flujo_lec.ReadSingle), "Curv1")
                         listaParametros.Add(CDbl(flujo_lec.ReadSingle), "Curv2")
@@ -306,7 +306,7 @@ Public Class ArchivosBinarios
     Public Sub EscribeEncabezado(ByRef curva As CurvaVul, ByVal path As String)
 
         Dim archivo As System.IO.FileStream = New System.IO.FileStream(path, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-        Dim flujo_esc As System.IO.BinaryWriter = New System.IO.BinaryWriter(archivo)
+        Dim flujo_esc As System.IO.BinaryWriter = New System.IO.BinaryWriter(archivo, System.Text.Encoding.GetEncoding("iso-8859-1"))
 
         flujo_esc.Write(CShort(curva.TipoAmenaza))
         flujo_esc.Write(CShort(curva.TipoCurva))
@@ -384,7 +384,7 @@ Public Class ArchivosBinarios
                         flujo_esc.Write(CSng(listaParametros.Item("m")))
                         flujo_esc.Write(CSng(listaParametros.Item("a1")))
                         flujo_esc.Write(CSng(listaParametros.Item("a2")))
-                        flujo_esc.Write(CSng(listaParametros.Item("Da_y")))
+                        flujo_esc.Write(CSng(listaParametros.Item("Da_p")))
                         flujo_esc.Write(CSng(listaParametros.Item("Da_u")))
                         flujo_esc.Write(CSng(listaParametros.Item("Curv1")))
                         flujo_esc.Write(CSng(listaParametros.Item("Curv2")))
@@ -505,7 +505,7 @@ Public Class ArchivosBinarios
                         ' Writing reads hazard-specific result keys, not the Curv_Vul_Fis and
                         ' Curv_Vul_Hum entries that LeePuntos fills, so these keys must be present
                         ' before writing.
-                        Dim c_efectos_del_agua_fis(,) As Double = curva.result.Item("curva_capa_vulnerabilidad_fis")
+                        Dim c_efectos_del_agua_fis(,) As Single = curva.result.Item("curva_capa_vulnerabilidad_fis")
 
                         ' UBound on a two-dimensional array returns the upper bound of the first
                         ' dimension, the row index.
@@ -514,7 +514,7 @@ Public Class ArchivosBinarios
                             flujo_esc.Write(CSng(c_efectos_del_agua_fis(ii, 3)))
                         Next
 
-                        Dim c_efectos_del_agua_hum(,) As Double = curva.result.Item("curva_capa_vulnerabilidad_hum")
+                        Dim c_efectos_del_agua_hum(,) As Single = curva.result.Item("curva_capa_vulnerabilidad_hum")
 
                         For ii As Integer = 0 To UBound(c_efectos_del_agua_hum)
                             flujo_esc.Write(CSng(c_efectos_del_agua_hum(ii, 1)))
@@ -523,7 +523,7 @@ Public Class ArchivosBinarios
 
                     Case CurvaVul.Tipo_Curva.Daño
 
-                        Dim Daño_material_fis(,) As Double = curva.result.Item("curva_daño_vulnerabilidad_fis")
+                        Dim Daño_material_fis(,) As Single = curva.result.Item("curva_daño_vulnerabilidad_fis")
 
                         For ii As Integer = 0 To UBound(Daño_material_fis)
                             flujo_esc.Write(CSng(Daño_material_fis(ii, 1)))
@@ -531,7 +531,7 @@ Public Class ArchivosBinarios
 
                         Next
 
-                        Dim Daño_material_hum(,) As Double = curva.result.Item("curva_daño_vulnerabilidad_hum")
+                        Dim Daño_material_hum(,) As Single = curva.result.Item("curva_daño_vulnerabilidad_hum")
 
                         For ii As Integer = 0 To UBound(Daño_material_hum)
                             flujo_esc.Write(CSng(Daño_material_hum(ii, 1)))
@@ -541,7 +541,7 @@ Public Class ArchivosBinarios
                     Case CurvaVul.Tipo_Curva.Fragilidad
 
 
-                        Dim c_efectos_del_agua_fis(,) As Double = curva.result.Item("curva_frag_vulnerabilidad_fis")
+                        Dim c_efectos_del_agua_fis(,) As Single = curva.result.Item("curva_frag_vulnerabilidad_fis")
 
                         For ii As Integer = 0 To UBound(c_efectos_del_agua_fis)
                             flujo_esc.Write(CSng(c_efectos_del_agua_fis(ii, 1)))
@@ -550,7 +550,7 @@ Public Class ArchivosBinarios
                             flujo_esc.Write(CSng(c_efectos_del_agua_fis(ii, 9)))
                         Next
 
-                        Dim c_efectos_del_agua_hum(,) As Double = curva.result.Item("curva_frag_vulnerabilidad_hum")
+                        Dim c_efectos_del_agua_hum(,) As Single = curva.result.Item("curva_frag_vulnerabilidad_hum")
 
                         For ii As Integer = 0 To UBound(c_efectos_del_agua_hum)
                             flujo_esc.Write(CSng(c_efectos_del_agua_hum(ii, 1)))
@@ -559,14 +559,14 @@ Public Class ArchivosBinarios
 
                 End Select
             Case CurvaVul.Tipo_Amenaza.inundacion
-                Dim puntosFisica(,) As Double = curva.result.Item("vul_fis_inundacion")
+                Dim puntosFisica(,) As Single = curva.result.Item("vul_fis_inundacion")
 
                 For ii As Integer = 0 To UBound(puntosFisica)
                     flujo_esc.Write(CSng(puntosFisica(ii, 1)))
                     flujo_esc.Write(CSng(puntosFisica(ii, 3)))
                 Next
 
-                Dim puntosHumano(,) As Double = curva.result.Item("vul_hum_inundacion")
+                Dim puntosHumano(,) As Single = curva.result.Item("vul_hum_inundacion")
 
                 For ii As Integer = 0 To UBound(puntosHumano)
                     flujo_esc.Write(CSng(puntosHumano(ii, 1)))
@@ -576,14 +576,14 @@ Public Class ArchivosBinarios
 
             Case CurvaVul.Tipo_Amenaza.Viento
 
-                Dim puntosFisica(,) As Double = curva.result.Item("vul_fis_viento_flujo")
+                Dim puntosFisica(,) As Single = curva.result.Item("vul_fis_viento_flujo")
 
                 For ii As Integer = 0 To UBound(puntosFisica)
                     flujo_esc.Write(CSng(puntosFisica(ii, 1)))
                     flujo_esc.Write(CSng(puntosFisica(ii, 3)))
                 Next
 
-                Dim puntosHumano(,) As Double = curva.result.Item("vul_hum_viento_flujo")
+                Dim puntosHumano(,) As Single = curva.result.Item("vul_hum_viento_flujo")
 
                 For ii As Integer = 0 To UBound(puntosHumano)
                     flujo_esc.Write(CSng(puntosHumano(ii, 1)))
@@ -592,14 +592,14 @@ Public Class ArchivosBinarios
 
 
             Case CurvaVul.Tipo_Amenaza.Lluvia_Cenizas
-                Dim puntosFisica(,) As Double = curva.result.Item("vul_fis_tephra")
+                Dim puntosFisica(,) As Single = curva.result.Item("vul_fis_tephra")
 
                 For ii As Integer = 0 To UBound(puntosFisica)
                     flujo_esc.Write(CSng(puntosFisica(ii, 1)))
                     flujo_esc.Write(CSng(puntosFisica(ii, 3)))
                 Next
 
-                Dim puntosHumano(,) As Double = curva.result.Item("vul_hum_tephra")
+                Dim puntosHumano(,) As Single = curva.result.Item("vul_hum_tephra")
 
                 For ii As Integer = 0 To UBound(puntosHumano)
                     flujo_esc.Write(CSng(puntosHumano(ii, 1)))

@@ -54,7 +54,9 @@ Public Class CurvaVul
 
     Dim iWorksheetFunction1 As Excel.Application
 
-    Public IdCurva, code, NombreCurva, descripcion, creador, proyecto As String
+    Public IdCurva As String
+    ' Empty until given, so that a curve made by parameters or by points can be written.
+    Public code As String = "", NombreCurva As String = "", descripcion As String = "", creador As String = "", proyecto As String = ""
     Public fecha As Date
     Public parametros As New Collection
     Public result As New Collection
@@ -490,7 +492,8 @@ Public Class CurvaVul
         ' Metadata comes from the second curve, so at least two files are needed. ponderacion
         ' needs one entry per file.
         curvaResult.TipoAmenaza = curvas(1).TipoAmenaza
-        curvaResult.TipoCurva = curvas(1).TipoCurva
+        ' The result holds only Curv_Vul_Fis and Curv_Vul_Hum, the results of a curve by points.
+        curvaResult.TipoCurva = Tipo_Curva.Por_puntos
         curvaResult.descripcion = curvas(1).descripcion
         curvaResult.proyecto = curvas(1).proyecto
         curvaResult.creador = curvas(1).creador

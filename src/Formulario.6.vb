@@ -89,18 +89,20 @@ Partial Public Class Formulario
             ' separator; a non-numeric factor throws.
             factor(i) = item_actual.Substring(0, item_actual.IndexOf(","))
         Next
-        ' curva is overwritten even when the result is Nothing; the chart then keeps its previous
-        ' data.
-        curva = curva.Cal_Vul_Ponerada(archivos, factor)
-        If IsNothing(curva) Then
+        ' When the curves don't match the result is Nothing: curva and the chart keep what they had.
+        Dim ponderada As CurvaVul = curva.Cal_Vul_Ponerada(archivos, factor)
+        If IsNothing(ponderada) Then
 
         Else
+            curva = ponderada
             GraficaVul.ChartData = curva.result.Item("Curv_Vul_Fis")
         End If
 
     End Sub
 
     Private Sub Button_SubeNivel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_SubeNivel.Click
+        ' Under Mono the program's folder is written with "/", which the lines below don't split at.
+        TextBoxDir.Text = TextBoxDir.Text.Replace("/", "\")
         ' Drops the last character (the trailing backslash), then keeps text up to the previous
         ' backslash, e.g. "C:\a\b\" gives "C:\a\"; "C:\" gives an empty string.
         TextBoxDir.Text = Microsoft.VisualBasic.Left(TextBoxDir.Text, InStrRev(Microsoft.VisualBasic.Left(TextBoxDir.Text, Microsoft.VisualBasic.Len(TextBoxDir.Text) - 1), "\", , CompareMethod.Text))

@@ -229,7 +229,7 @@ Partial Public Class Formulario
             Select Case curva.TipoCurva
               Case CurvaVul.Tipo_Curva.Capacidad
                 Sismo_capacidad()
-              Case CurvaVul.Tipo_Curva.generica
+              Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.generica
                 Vulnerabilidad()
             End Select
           Case CurvaVul.Tipo_Amenaza.Inundacion

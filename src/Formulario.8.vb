@@ -51,9 +51,9 @@ Partial Public Class Formulario
             curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1
         End If
 
-        ' If both buttons are checked, this later assignment wins and the type is generica.
+        ' If both buttons are checked, this later assignment wins and the type is Por_puntos.
         If ToolStripButton_puntos.Checked Then
-            curva.TipoCurva = CurvaVul.Tipo_Curva.generica
+            curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos
         End If
 
         Label1_1.Visible = True
@@ -211,6 +211,8 @@ Partial Public Class Formulario
 
         ' Bar values are divided by 10, so this caps Curv1 at about 100.
         HScrollBar_Capa_Curvp.Maximum = 1009
+        ' During Scroll the moving bar's Value still holds the old position.
+        sender.Value = e.NewValue
 
         ' Collection.Remove raises an error when the key is missing, so param_capa with Curv1 and
         ' Curv2 must already exist (built by parametros_Capa_KeyDown) before these bars are
@@ -341,12 +343,15 @@ Partial Public Class Formulario
         If e.NewValue + 9 = sender.Maximum Then
             sender.Maximum = e.NewValue + 10
         End If
+        ' actualiza_parametros_Inundacion reads every bar's Value, which still holds the old
+        ' position of the moving one during Scroll.
+        sender.Value = e.NewValue
         actualiza_parametros_Inundacion()
     End Sub
     Private Sub parametros_Inudacion_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox_Inund_fis_max.KeyDown, TextBox_Inund_hum_max.KeyDown, TextBox_Inund_IntMed.KeyDown, TextBox_Inund_DañoMed.KeyDown, TextBox_Inund_Dh.KeyDown, TextBox_Inund_Npisos.KeyDown
         If e.KeyValue = Keys.Enter Then actualiza_parametros_Inundacion()
     End Sub
-    Private Sub actualiza_parametros_Inundacion()
+    Private Sub actualiza_parametros_Inundacion() Handles Combo_Inunda_unid.SelectedIndexChanged
 
         Dim param_viento As New Collection
 

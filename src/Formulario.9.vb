@@ -164,6 +164,8 @@ Partial Public Class Formulario
     ''' </summary>
     Private Sub Ajusta_puntos(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar_Ajuste_punto.Scroll, HScrollBar_Ajusta_int.Scroll, VScrollBar_Ajusta_daño.Scroll
         Dim scr As ScrollBar = sender
+        ' Ajusta_curva reads the bars' Value, which still holds the old position during Scroll.
+        scr.Value = e.NewValue
         Dim tcurva As String = nombre_curva_vul()
         Dim curva_vul(,) As Single = IIf(ToolStripButton_Vul_Fis.Checked, curva.result(tcurva), curva.result(tcurva))
         Ajusta_curva(curva_vul, scr)

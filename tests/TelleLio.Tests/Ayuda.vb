@@ -67,8 +67,34 @@ Public Module Ayuda
     ''' <summary>Chooses a hazard and a system of the database as the combos do.</summary>
     Public Sub EligeCurva(ByVal f As Formulario, ByVal amenaza As Integer, ByVal sistema As String, Optional ByVal nivel As Integer = 0)
         f.ComboAmenaza.SelectedIndex = amenaza
-        If amenaza = 0 Then f.ComboCodeLevel.SelectedIndex = nivel
         f.ComboCurvas2.SelectedItem = sistema
+        If amenaza = 0 Then f.ComboCodeLevel.SelectedIndex = nivel
+    End Sub
+
+    Public Function CarpetaTemporal() As String
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "tellelio_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(carpeta)
+        Return carpeta
+    End Function
+
+    ''' <summary>Guardar, answering the save dialog with the path to write.</summary>
+    Public Sub Guarda(ByVal f As Formulario, ByVal ruta As String)
+        ConDialogo(Sub() f.ToolStripButton_guardar.PerformClick(),
+                   Function(d)
+                       For Each c As Control In d.Controls
+                           If TypeOf c Is ComboBox AndAlso c.Text = f.SaveFileDialog1.FileName Then c.Text = ruta
+                       Next
+                       d.AcceptButton.PerformClick()
+                       Return d.Text
+                   End Function)
+    End Sub
+
+    ''' <summary>Abrir, then the folder typed with Enter and a click on the file.</summary>
+    Public Sub Abre(ByVal f As Formulario, ByVal carpeta As String, ByVal archivo As String)
+        If Not f.ToolStripButton_abrir.Checked Then f.ToolStripButton_abrir.PerformClick()
+        Escribe(f.TextBoxDir, carpeta)
+        f.ListBox7.SelectedItem = archivo
+        Pulsa(f.ListBox7)
     End Sub
 
 End Module

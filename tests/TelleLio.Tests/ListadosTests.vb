@@ -2,12 +2,6 @@ Imports TelleLio
 
 Public Class ListadosTests
 
-    Private Shared Function CarpetaTemporal() As String
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "tellelio_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(carpeta)
-        Return carpeta
-    End Function
-
     <Fact>
     Public Sub Listados_DaSubcarpetasArchivosYMarcador()
         Dim carpeta As String = CarpetaTemporal()

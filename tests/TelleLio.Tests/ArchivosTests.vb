@@ -1,0 +1,67 @@
+Imports TelleLio
+
+Public Class ArchivosTests
+
+    <Fact>
+    Public Sub GuardarYAbrir_CurvasDeLaBaseConSusDatos()
+        Dim carpeta As String = CarpetaTemporal()
+        Using f As Formulario = AbreFormulario()
+            EligeCurva(f, 0, "MR_3P")
+            f.Nombre_Curva.Text = "Muro de prueba"
+            f.Creador.Text = "Ana"
+            f.Proyecto.Text = "Barrio"
+            Guarda(f, Path.Combine(carpeta, "sismo.fvu"))
+            EligeCurva(f, 1, "PCR_6P")
+            Guarda(f, Path.Combine(carpeta, "inunda.fvu"))
+            EligeCurva(f, 2, "AD_1P")
+            Guarda(f, Path.Combine(carpeta, "viento.fvu"))
+            EligeCurva(f, 3, "MR_3P")
+            Guarda(f, Path.Combine(carpeta, "flujo.fvu"))
+
+            Abre(f, carpeta, "sismo.fvu")
+            Assert.Equal(New Object() {"flujo.fvu", "inunda.fvu", "sismo.fvu", "viento.fvu"}, f.ListBox7.Items.Cast(Of Object).ToArray)
+            Assert.True(f.GroupBoxSismo.Visible And f.GroupBox_Arch_fvu.Visible)
+            Assert.Equal(0.45, CDbl(f.TextBox_Capa_Say.Text), 4)
+            Assert.Equal(New String() {"Muro de prueba", "Ana", "Barrio"}, {f.Nombre_Curva.Text, f.Creador.Text, f.Proyecto.Text})
+
+            ' A flood curve from the database is saved with curve type and unit -1.
+            Abre(f, carpeta, "inunda.fvu")
+            Assert.Equal(-1, CurvaDe(f).TipoCurva)
+            Assert.True(f.GroupBox_Inunda_fis.Visible)
+            Assert.Equal("0.6", f.TextBox_delta.Text)
+
+            ' The wind panel: 0.5 at the typed mean velocity, here the 11th point, with air at 1.2.
+            Abre(f, carpeta, "viento.fvu")
+            Assert.True(f.GroupBox_Viento_fis.Visible And f.GroupBox_vul_fis.Visible)
+            Dim paso As Single = CurvaDe(f).delta
+            Escribe(f.TextBox_Viento_g, (10 * paso).ToString)
+            Assert.Equal(0.5, CurvaDe(f).result("vul_fis_viento_flujo")(10, 1), 3)
+            Desplaza(f.HScrollBar_Viento_Curv, 50)
+            Assert.Equal(5.0, CurvaDe(f).parametros("param_viento_flujo")("desv"))
+
+            Abre(f, carpeta, "flujo.fvu")
+            Assert.True(f.GroupBox_Flujos_fis.Visible)
+            ' A flow of density 100 reaches the mean at a velocity 1.2/100 of the typed one.
+            Escribe(f.TextBox_Flujo_g, (10 * paso * 100 / 1.2).ToString)
+            Assert.Equal(0.5, CurvaDe(f).result("vul_fis_viento_flujo")(10, 1), 3)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NavegarCarpetas_UnidadCarpetaYSubirNivel()
+        Dim carpeta As String = CarpetaTemporal()
+        Using f As Formulario = AbreFormulario()
+            f.ToolStripButton_abrir.PerformClick()
+            f.ComboBox3.SelectedIndex = 0
+            Assert.Equal(Environment.GetLogicalDrives()(0), f.TextBoxDir.Text)
+            Escribe(f.TextBoxDir, Path.GetDirectoryName(carpeta))
+            f.ListBox8.SelectedItem = Path.GetFileName(carpeta)
+            Pulsa(f.ListBox8)
+            Assert.True(f.TextBoxDir.Text.EndsWith(Path.GetFileName(carpeta) & "\"))
+            Assert.False(f.ListBox7.Enabled)
+            f.Button_SubeNivel.PerformClick()
+            Assert.Contains(Path.GetFileName(carpeta), f.ListBox8.Items.Cast(Of String))
+        End Using
+    End Sub
+
+End Class

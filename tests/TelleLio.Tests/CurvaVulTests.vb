@@ -1,0 +1,58 @@
+Imports TelleLio
+
+Public Class CurvaVulTests
+
+    Private Shared ReadOnly carga As New CargaParametros With {.directorio = CarpetaPrograma, .archivo = "BD_parametros.mdb"}
+
+    <Fact>
+    Public Sub ArchivoBinario_DevuelveLaCurvaDeCapacidad()
+        Dim curva As New CurvaVul With {.IdCurva = "MR_3P", .code = "A", .TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo, .TipoCurva = CurvaVul.Tipo_Curva.Capacidad, .NoPuntos = 10, .delta = 0.5}
+        carga.carag_datos_curva(curva)
+        carga.carga_parametros_capacidad(curva)
+        carga.carga_parametros_sismo_hum(curva)
+        curva.Cal_Capacidad()
+        Dim ruta As String = Path.Combine(CarpetaTemporal(), "capa.bin")
+        Dim binario As New ArchivosBinarios
+        binario.Escribe_Archivo(curva, ruta)
+
+        Dim leida As New CurvaVul
+        binario.Lee_Archivo(leida, ruta)
+        Assert.Equal({CurvaVul.Tipo_Amenaza.Sismo, 10, "MR_3P", "A"}, New Object() {leida.TipoAmenaza, leida.NoPuntos, leida.IdCurva, leida.code})
+        Assert.Equal(0.25, leida.parametros("param_capa")("Da_p"), 6)
+        Assert.Equal(0.15, leida.parametros("param_sismo_hum")("atrapados"), 6)
+        Dim fis(,) As Single = curva.result("curva_capa_vulnerabilidad_fis"), leidos(,) As Single = leida.result("Curv_Vul_Fis")
+        For i = 0 To 9
+            Assert.Equal({fis(i, 0), fis(i, 1), fis(i, 3)}, {leidos(i, 0), leidos(i, 1), leidos(i, 3)})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LlamadasPublicas_VientoYCenizaConLaMitadEnLaMedia()
+        Dim viento As New CurvaVul With {.IdCurva = "MR_3P", .TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento, .NoPuntos = 20, .delta = 10}
+        carga.carga_parametros_Viento_Flujo(viento)
+        viento.Cal_viento_flujo()
+        ' Int_med_viento 120 with air at 1.2: half the damage at the 13th point.
+        Assert.Equal(0.5, viento.result("vul_fis_viento_flujo")(12, 1), 4)
+        Assert.Equal(CurvaVul.Tipo_Intensidad.Velocidad_maxima, viento.intensidad)
+
+        Dim ceniza As New CurvaVul With {.NoPuntos = 11, .delta = 0.1}
+        Dim param_ceniza As New Collection
+        param_ceniza.Add(0.5, "int_daño_medio")
+        param_ceniza.Add(3, "desv")
+        param_ceniza.Add(0.8, "int_daño_medio_hum")
+        param_ceniza.Add(2, "desv_hum")
+        ceniza.parametros.Add(param_ceniza, "param_ceniza")
+        ceniza.Cal_tephra()
+        Assert.Equal(0.5, ceniza.result("vul_fis_tephra")(5, 1), 3)
+        Assert.Equal(0.5, ceniza.result("vul_hum_tephra")(8, 1), 3)
+        Assert.Equal(CurvaVul.Tipo_Intensidad.Espesor, ceniza.intensidad)
+    End Sub
+
+    <Fact>
+    Public Sub NormSDist_EsLaNormalEstandar()
+        Dim excel As Object = CreateObject("Excel.Application")
+        Assert.Equal(0.5, excel.NormSDist(0), 10)
+        Assert.Equal(0.97725, excel.NormSDist(2), 5)
+    End Sub
+
+End Class
