@@ -238,7 +238,7 @@ Partial Public Class Formulario
             Vulnerabilidad()
           Case CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
             Vulnerabilidad()
-          Case CurvaVul.Tipo_Amenaza.Lluvia_Cenizas
+          Case CurvaVul.Tipo_Amenaza.Lluvia_Cenizas, CurvaVul.Tipo_Amenaza.Deslizamiento
             Vulnerabilidad()
           Case CurvaVul.Tipo_Amenaza.Tsunami
 

@@ -17,9 +17,11 @@ Public Class ArchivosTests
             Guarda(f, Path.Combine(carpeta, "viento.fvu"))
             EligeCurva(f, 3, "MR_3P")
             Guarda(f, Path.Combine(carpeta, "flujo.fvu"))
+            EligeCurva(f, 5, "PCR_6P")
+            Guarda(f, Path.Combine(carpeta, "desliza.fvu"))
 
             Abre(f, carpeta, "sismo.fvu")
-            Assert.Equal(New Object() {"flujo.fvu", "inunda.fvu", "sismo.fvu", "viento.fvu"}, f.ListBox7.Items.Cast(Of Object).ToArray)
+            Assert.Equal(New Object() {"desliza.fvu", "flujo.fvu", "inunda.fvu", "sismo.fvu", "viento.fvu"}, f.ListBox7.Items.Cast(Of Object).ToArray)
             Assert.True(f.GroupBoxSismo.Visible And f.GroupBox_Arch_fvu.Visible)
             Assert.Equal(0.45, CDbl(f.TextBox_Capa_Say.Text), 4)
             Assert.Equal(New String() {"Muro de prueba", "Ana", "Barrio"}, {f.Nombre_Curva.Text, f.Creador.Text, f.Proyecto.Text})
@@ -44,6 +46,10 @@ Public Class ArchivosTests
             ' A flow of density 100 reaches the mean at a velocity 1.2/100 of the typed one.
             Escribe(f.TextBox_Flujo_g, (10 * paso * 100 / 1.2).ToString)
             Assert.Equal(0.5, CurvaDe(f).result("vul_fis_viento_flujo")(10, 1), 3)
+
+            Abre(f, carpeta, "desliza.fvu")
+            Assert.Equal(CurvaVul.Tipo_Amenaza.Deslizamiento, CurvaDe(f).TipoAmenaza)
+            Assert.Same(CurvaDe(f).result("curva_vulnerabilidad_fis"), f.GraficaVul.ChartData)
         End Using
     End Sub
 
