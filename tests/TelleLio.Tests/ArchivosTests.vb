@@ -58,6 +58,9 @@ Public Class ArchivosTests
         Dim carpeta As String = CarpetaTemporal()
         Using f As Formulario = AbreFormulario()
             f.ToolStripButton_abrir.PerformClick()
+            ' Up one level from the program's folder, which Mono writes with "/".
+            f.Button_SubeNivel.PerformClick()
+            Assert.Contains(Path.GetFileName(CarpetaPrograma), f.ListBox8.Items.Cast(Of String))
             f.ComboBox3.SelectedIndex = 0
             Assert.Equal(Environment.GetLogicalDrives()(0), f.TextBoxDir.Text)
             Escribe(f.TextBoxDir, Path.GetDirectoryName(carpeta))

@@ -84,6 +84,8 @@ Public Class ModosTests
     Public Sub Ponderar_SumaPonderadaOMensajeSiNoCoinciden()
         Dim carpeta As String = CarpetaTemporal()
         Using f As Formulario = AbreFormulario()
+            ' Ponderar clears the code level that an earthquake curve left chosen.
+            EligeCurva(f, 0, "MR_3P")
             EligeCurva(f, 2, "AD_1P")
             Guarda(f, Path.Combine(carpeta, "a.fvu"))
             EligeCurva(f, 2, "PCR_6P")
