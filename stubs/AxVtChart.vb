@@ -88,36 +88,32 @@ Namespace Global.AxVtChartLib6
             MyBase.OnPaint(e)
             Dim values As Array = TryCast(data, Array)
             If values Is Nothing OrElse values.Rank <> 2 OrElse values.GetLength(0) < 2 OrElse values.GetLength(1) < 2 Then Return
-            Dim pairs As Integer = values.GetLength(1) \ 2
-            Dim rows As Integer = values.GetLength(0)
-            Dim minX, minY As Double, maxX, maxY As Double
-            minX = Double.MaxValue : minY = Double.MaxValue : maxX = Double.MinValue : maxY = Double.MinValue
-            For p = 0 To pairs - 1
-                For r = 0 To rows - 1
-                    Dim x As Double = CDbl(values.GetValue(r, 2 * p)), y As Double = CDbl(values.GetValue(r, 2 * p + 1))
-                    If Double.IsNaN(x) OrElse Double.IsNaN(y) OrElse Double.IsInfinity(x) OrElse Double.IsInfinity(y) Then Continue For
-                    minX = Math.Min(minX, x) : maxX = Math.Max(maxX, x)
-                    minY = Math.Min(minY, y) : maxY = Math.Max(maxY, y)
+            ' The finite (x, y) points of the column pairs (0,1) and (2,3).
+            Dim series As New List(Of List(Of PointF))
+            For p = 0 To Math.Min(values.GetLength(1) \ 2, 2) - 1
+                Dim serie As New List(Of PointF)
+                For r = 0 To values.GetLength(0) - 1
+                    Dim x As Single = CSng(values.GetValue(r, 2 * p)), y As Single = CSng(values.GetValue(r, 2 * p + 1))
+                    If Single.IsNaN(x) OrElse Single.IsNaN(y) OrElse Single.IsInfinity(x) OrElse Single.IsInfinity(y) Then Continue For
+                    serie.Add(New PointF(x, y))
                 Next
+                series.Add(serie)
             Next
-            If minX > maxX Then Return
+            Dim todos As List(Of PointF) = series.SelectMany(Function(serie) serie).ToList
+            If todos.Count = 0 Then Return
+            Dim minX As Single = todos.Min(Function(q) q.X), maxX As Single = todos.Max(Function(q) q.X)
+            Dim minY As Single = todos.Min(Function(q) q.Y), maxY As Single = todos.Max(Function(q) q.Y)
             If maxX = minX Then maxX = minX + 1
             If maxY = minY Then maxY = minY + 1
             Dim area As New Rectangle(8, 8, Math.Max(1, Width - 16), Math.Max(1, Height - 16))
             e.Graphics.DrawRectangle(Pens.Gray, area)
             Dim colors() As Color = {Color.Blue, Color.Red}
-            For p = 0 To Math.Min(pairs, 2) - 1
-                Dim points As New List(Of PointF)
-                For r = 0 To rows - 1
-                    Dim x As Double = CDbl(values.GetValue(r, 2 * p)), y As Double = CDbl(values.GetValue(r, 2 * p + 1))
-                    If Double.IsNaN(x) OrElse Double.IsNaN(y) OrElse Double.IsInfinity(x) OrElse Double.IsInfinity(y) Then Continue For
-                    points.Add(New PointF(CSng(area.Left + (x - minX) / (maxX - minX) * area.Width), CSng(area.Bottom - (y - minY) / (maxY - minY) * area.Height)))
-                Next
-                If points.Count > 1 Then
-                    Using pen As New Pen(colors(p), 2)
-                        e.Graphics.DrawLines(pen, points.ToArray)
-                    End Using
-                End If
+            For p = 0 To series.Count - 1
+                If series(p).Count < 2 Then Continue For
+                Dim points() As PointF = series(p).Select(Function(q) New PointF(area.Left + (q.X - minX) / (maxX - minX) * area.Width, area.Bottom - (q.Y - minY) / (maxY - minY) * area.Height)).ToArray
+                Using pen As New Pen(colors(p), 2)
+                    e.Graphics.DrawLines(pen, points)
+                End Using
             Next
         End Sub
 
