@@ -28,7 +28,9 @@ Public Class ArchivosASCII
         archivo.WriteLine("Amenaza " & curva.TipoAmenaza.ToString)
         ' A points curve of any hazard is written by its Por_puntos block alone, below.
         If curva.TipoCurva <> CurvaVul.Tipo_Curva.Por_puntos Then
-        Select Case curva.TipoAmenaza
+        ' A flood curve made in Gráfica mode (Vulnerabilidad_1) has no flood tables nor
+        ' param_inunda: it is written in the generic layout of Case Else, as a wind curve is.
+        Select Case IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Amenaza.Viento, curva.TipoAmenaza)
             Case CurvaVul.Tipo_Amenaza.Sismo
 
                 Select Case curva.TipoCurva
@@ -438,7 +440,8 @@ Public Class ArchivosASCII
         ' is not handled below, and for a points curve, no parameter lines are read.
         leer = archivo.ReadLine 'Parametros Vulnerabilidad
         If curva.TipoCurva <> CurvaVul.Tipo_Curva.Por_puntos Then
-        Select Case curva.TipoAmenaza
+        ' A Vulnerabilidad_1 flood curve (Gráfica mode) holds the six param_vul values of a wind curve.
+        Select Case IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Amenaza.Viento, curva.TipoAmenaza)
             Case CurvaVul.Tipo_Amenaza.Sismo 'Sismo
                 Select Case curva.TipoCurva
                     Case CurvaVul.Tipo_Curva.Capacidad

@@ -233,7 +233,8 @@ Partial Public Class Formulario
                 Vulnerabilidad()
             End Select
           Case CurvaVul.Tipo_Amenaza.Inundacion
-            inundacion()
+            ' A flood curve made in Gráfica mode is a Vulnerabilidad_1 curve with param_vul.
+            If curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1 Then Vulnerabilidad() Else inundacion()
           Case CurvaVul.Tipo_Amenaza.Viento
             Vulnerabilidad()
           Case CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
@@ -248,7 +249,7 @@ Partial Public Class Formulario
         GroupBox_vul_fis.Visible = IIf((curva.TipoCurva = CurvaVul.Tipo_Curva.generica Or _
           (curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1 Or _
           curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_2)), True, False)
-        GroupBox_Inunda_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion, True, False)
+        GroupBox_Inunda_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And curva.TipoCurva <> CurvaVul.Tipo_Curva.Vulnerabilidad_1, True, False)
         GroupBox_Viento_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento, True, False)
         GroupBox_Flujos_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos, True, False)
 

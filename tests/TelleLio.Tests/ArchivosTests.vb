@@ -54,6 +54,27 @@ Public Class ArchivosTests
     End Sub
 
     <Fact>
+    Public Sub GuardarYAbrir_InundacionHechaEnGrafica()
+        Dim carpeta As String = CarpetaTemporal()
+        Using f As Formulario = AbreFormulario()
+            f.ToolStripButton_grafica.PerformClick()
+            f.ComboAmenaza.SelectedIndex = 1
+            Desplaza(f.HScrollBar_vul_miu_fis, 60)
+            Dim claves As String() = {"media_fis", "desviacion_fis", "daño_fis_max", "media_hum", "desviacion_hum", "daño_hum_max"}
+            Dim parametros As Single() = claves.Select(Function(c) CSng(CurvaDe(f).parametros("param_vul")(c))).ToArray
+            Dim fis(,) As Single = CurvaDe(f).result("curva_vulnerabilidad_fis")
+            Guarda(f, Path.Combine(carpeta, "inunda_grafica.fvu"))
+            f.ToolStripButton_grafica.PerformClick()
+
+            Abre(f, carpeta, "inunda_grafica.fvu")
+            Assert.Equal(parametros, claves.Select(Function(c) CSng(CurvaDe(f).parametros("param_vul")(c))))
+            Assert.Equal(fis, CurvaDe(f).result("curva_vulnerabilidad_fis"))
+            Assert.Same(CurvaDe(f).result("curva_vulnerabilidad_fis"), f.GraficaVul.ChartData)
+            Assert.True(f.GroupBox_vul_fis.Visible And Not f.GroupBox_Inunda_fis.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NavegarCarpetas_UnidadCarpetaYSubirNivel()
         Dim carpeta As String = CarpetaTemporal()
         Using f As Formulario = AbreFormulario()
