@@ -28,9 +28,7 @@ Public Class ArchivosASCII
         archivo.WriteLine("Amenaza " & curva.TipoAmenaza.ToString)
         ' A points curve of any hazard is written by its Por_puntos block alone, below.
         If curva.TipoCurva <> CurvaVul.Tipo_Curva.Por_puntos Then
-        ' A flood curve made in Gráfica mode (Vulnerabilidad_1) has no flood tables nor
-        ' param_inunda: it is written in the generic layout of Case Else, as a wind curve is.
-        Select Case IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Amenaza.Viento, curva.TipoAmenaza)
+        Select Case Amenaza_del_formato(curva)
             Case CurvaVul.Tipo_Amenaza.Sismo
 
                 Select Case curva.TipoCurva
@@ -440,8 +438,7 @@ Public Class ArchivosASCII
         ' is not handled below, and for a points curve, no parameter lines are read.
         leer = archivo.ReadLine 'Parametros Vulnerabilidad
         If curva.TipoCurva <> CurvaVul.Tipo_Curva.Por_puntos Then
-        ' A Vulnerabilidad_1 flood curve (Gráfica mode) holds the six param_vul values of a wind curve.
-        Select Case IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Amenaza.Viento, curva.TipoAmenaza)
+        Select Case Amenaza_del_formato(curva)
             Case CurvaVul.Tipo_Amenaza.Sismo 'Sismo
                 Select Case curva.TipoCurva
                     Case CurvaVul.Tipo_Curva.Capacidad
@@ -634,5 +631,14 @@ Public Class ArchivosASCII
         archivo.Close()
 
     End Sub
+
+    ''' <summary>
+    ''' The hazard whose layout the file of this curve has. A flood curve made in Gráfica mode
+    ''' (Vulnerabilidad_1) has no flood tables nor param_inunda: it is written and read in the
+    ''' generic layout, with the six param_vul values, as a wind curve is.
+    ''' </summary>
+    Private Function Amenaza_del_formato(ByVal curva As CurvaVul) As CurvaVul.Tipo_Amenaza
+        Return IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Amenaza.Viento, curva.TipoAmenaza)
+    End Function
 
 End Class
