@@ -103,8 +103,10 @@ Partial Public Class Formulario
     Private Sub Button_SubeNivel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_SubeNivel.Click
         ' Under Mono the program's folder is written with "/", which the lines below don't split at.
         TextBoxDir.Text = TextBoxDir.Text.Replace("/", "\")
+        ' A root such as "C:\" (or an empty box) has no level above it and is kept as it is.
+        If InStr(TextBoxDir.Text.TrimEnd("\"c), "\") = 0 Then Exit Sub
         ' Drops the last character (the trailing backslash), then keeps text up to the previous
-        ' backslash, e.g. "C:\a\b\" gives "C:\a\"; "C:\" gives an empty string.
+        ' backslash, e.g. "C:\a\b\" gives "C:\a\".
         TextBoxDir.Text = Microsoft.VisualBasic.Left(TextBoxDir.Text, InStrRev(Microsoft.VisualBasic.Left(TextBoxDir.Text, Microsoft.VisualBasic.Len(TextBoxDir.Text) - 1), "\", , CompareMethod.Text))
         ListBox8.Items.Clear()
         ListBox8.Items.AddRange(listado.CargaListaDir(TextBoxDir.Text))

@@ -120,7 +120,9 @@ Partial Public Class Formulario
                         DataGridView_vul_puntos_hum.Rows(i).Cells(2).Value = i * curva.delta / curva.NoPuntos / 2
                     Next
 
-                ElseIf Not sender.Equals(DataGridView_vul_puntos_fis) Then
+                ElseIf Not sender.Equals(DataGridView_vul_puntos_fis) And Not sender.Equals(DataGridView_vul_puntos_hum) Then
+                    ' Here sender is the curve that Ajusta_puntos edited; Enter in either grid only
+                    ' reads the grids below.
                     Select Case TabControl_Vul_puntos.SelectedIndex
                         Case 0
                             For i = 0 To .Rows.Count - 1

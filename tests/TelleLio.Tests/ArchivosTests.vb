@@ -84,6 +84,10 @@ Public Class ArchivosTests
             Assert.Contains(Path.GetFileName(CarpetaPrograma), f.ListBox8.Items.Cast(Of String))
             f.ComboBox3.SelectedIndex = 0
             Assert.Equal(Environment.GetLogicalDrives()(0), f.TextBoxDir.Text)
+            ' Up from the root stays at the root, however often it is pressed.
+            f.Button_SubeNivel.PerformClick()
+            f.Button_SubeNivel.PerformClick()
+            Assert.Equal(Environment.GetLogicalDrives()(0).Replace("/", "\"), f.TextBoxDir.Text)
             Escribe(f.TextBoxDir, Path.GetDirectoryName(carpeta))
             f.ListBox8.SelectedItem = Path.GetFileName(carpeta)
             Pulsa(f.ListBox8)

@@ -57,6 +57,9 @@ Public Class ModosTests
             Invoca(f.DataGridView_vul_puntos_fis, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal(0.6!, CurvaDe(f).result("Curv_Vul_Fis")(2, 1))
             f.TabControl_Vul_puntos.SelectedIndex = 1
+            f.DataGridView_vul_puntos_hum.Rows(2).Cells(1).Value = 0.3
+            Invoca(f.DataGridView_vul_puntos_hum, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal(0.3!, CurvaDe(f).result("Curv_Vul_Hum")(2, 1))
             Assert.Same(CurvaDe(f).result("Curv_Vul_Hum"), f.GraficaVul.ChartData)
             f.TabControl_Vul_puntos.SelectedIndex = 0
 
