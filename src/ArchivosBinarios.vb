@@ -428,10 +428,10 @@ Public Class ArchivosBinarios
 
                         Dim MatDaño() As Double = curva.parametros.Item("MatDaño")
 
-                        flujo_esc.Write(CSng(MatDaño(0)))
                         flujo_esc.Write(CSng(MatDaño(1)))
                         flujo_esc.Write(CSng(MatDaño(2)))
                         flujo_esc.Write(CSng(MatDaño(3)))
+                        flujo_esc.Write(CSng(MatDaño(4)))
 
                         ' Leaves the same 16-byte gap that LeeParametros skips.
                         flujo_esc.Seek(16, IO.SeekOrigin.Current)
@@ -574,7 +574,8 @@ Public Class ArchivosBinarios
                 Next
 
 
-            Case CurvaVul.Tipo_Amenaza.Viento
+            ' Both wind types share one layout, as in EscribeParametros.
+            Case CurvaVul.Tipo_Amenaza.Viento, CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
 
                 Dim puntosFisica(,) As Single = curva.result.Item("vul_fis_viento_flujo")
 

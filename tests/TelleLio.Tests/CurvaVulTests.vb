@@ -27,6 +27,29 @@ Public Class CurvaVulTests
     End Sub
 
     <Fact>
+    Public Sub ArchivoBinario_DevuelveFlujoYDañoMaterial()
+        Dim binario As New ArchivosBinarios, carpeta As String = CarpetaTemporal()
+        Dim flujo As New CurvaVul With {.IdCurva = "MR_3P", .TipoAmenaza = CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos, .NoPuntos = 10, .delta = 10}
+        carga.carga_parametros_Viento_Flujo(flujo)
+        flujo.Cal_viento_flujo()
+        binario.Escribe_Archivo(flujo, Path.Combine(carpeta, "flujo.bin"))
+        Dim leida As New CurvaVul
+        binario.Lee_Archivo(leida, Path.Combine(carpeta, "flujo.bin"))
+        Assert.Equal(flujo.result("vul_fis_viento_flujo")(9, 1), leida.result("Curv_Vul_Fis")(9, 1))
+
+        ' The reader fills the damage of the four states at indices 1 to 4.
+        Dim daño As New CurvaVul With {.IdCurva = "MR_3P", .TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo, .TipoCurva = CurvaVul.Tipo_Curva.Daño, .NoPuntos = 1}
+        carga.carga_parametros_sismo_hum(daño)
+        daño.parametros.Add(New Double() {0, 1, 2, 4, 8}, "MatSdDaño")
+        daño.parametros.Add(New Double() {0, 0.1, 0.3, 0.6, 1}, "MatDaño")
+        daño.result.Add(New Single(0, 3) {}, "curva_daño_vulnerabilidad_fis")
+        daño.result.Add(New Single(0, 3) {}, "curva_daño_vulnerabilidad_hum")
+        binario.Escribe_Archivo(daño, Path.Combine(carpeta, "daño.bin"))
+        binario.Lee_Archivo(leida, Path.Combine(carpeta, "daño.bin"))
+        Assert.Equal(New Double() {0, 0.1!, 0.3!, 0.6!, 1}, leida.parametros("MatDaño"))
+    End Sub
+
+    <Fact>
     Public Sub LlamadasPublicas_VientoYCenizaConLaMitadEnLaMedia()
         Dim viento As New CurvaVul With {.IdCurva = "MR_3P", .TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento, .NoPuntos = 20, .delta = 10}
         carga.carga_parametros_Viento_Flujo(viento)
