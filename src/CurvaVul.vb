@@ -120,18 +120,20 @@ Public Class CurvaVul
 
                 For i = 0 To NoPuntos - 1
                     vul_fis(i, 0) = 0.0001 + i * delta
-                    ' Lognormal curve: the standard normal CDF of ln(x/desviacion)/media. The
-                    ' result is 0.5 at x = desviacion, and media acts as the log dispersion.
-                    vul_fis(i, 1) = iWorksheetFunction1.NormSDist(1 / param_vul("media") * Math.Log(vul_fis(i, 0) / param_vul("desviacion")))
+                    ' Lognormal curve: the standard normal CDF of ln(x/desviacion_fis)/media_fis,
+                    ' from the same param_vul keys as Vulnerabilidad_1. The result is 0.5 at x =
+                    ' desviacion_fis, and media_fis acts as the log dispersion.
+                    vul_fis(i, 1) = iWorksheetFunction1.NormSDist(1 / param_vul("media_fis") * Math.Log(vul_fis(i, 0) / param_vul("desviacion_fis")))
 
                     vul_fis(i, 2) = vul_fis(i, 0)
                     vul_fis(i, 3) = Cal_Sigma(vul_fis(i, 1), Param_Sigma_fis)
 
 
+                    ' The human curve takes the same form with the _hum keys.
                     vul_hum(i, 0) = vul_fis(i, 0)
-                    vul_hum(i, 1) = result(0)
+                    vul_hum(i, 1) = iWorksheetFunction1.NormSDist(1 / param_vul("media_hum") * Math.Log(vul_fis(i, 0) / param_vul("desviacion_hum")))
                     vul_hum(i, 2) = vul_hum(i, 0)
-                    vul_hum(i, 3) = Cal_Sigma(result(0), Param_Sigma_hum)
+                    vul_hum(i, 3) = Cal_Sigma(vul_hum(i, 1), Param_Sigma_hum)
 
                 Next
 
@@ -370,7 +372,7 @@ Public Class CurvaVul
             vul_hum(i, 0) = vul_fis(i, 0)
             vul_hum(i, 1) = Math.Round(1 - Math.Exp(Math.Log(0.5) * (vul_fis(i, 0) / param_ceniza("int_daño_medio_hum")) ^ param_ceniza("desv_hum")), 3)
             vul_hum(i, 2) = vul_fis(i, 0)
-            vul_hum(i, 3) = Cal_Sigma(vul_fis(i, 1), Param_Sigma_hum)
+            vul_hum(i, 3) = Cal_Sigma(vul_hum(i, 1), Param_Sigma_hum)
         Next
 
         If result.Contains("vul_fis_tephra") Then result.Remove("vul_fis_tephra")
@@ -780,7 +782,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.cm
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * fimax * b1 / b3
+                            vul_fis(i, 0) = vul_fis(i, 0) * fimax * b1
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)

@@ -68,7 +68,19 @@ Public Class CurvaVulTests
         ceniza.Cal_tephra()
         Assert.Equal(0.5, ceniza.result("vul_fis_tephra")(5, 1), 3)
         Assert.Equal(0.5, ceniza.result("vul_hum_tephra")(8, 1), 3)
+        ' The human deviation follows the human loss: its peak, 0.1, at a loss of 0.5.
+        Assert.Equal(0.1, ceniza.result("vul_hum_tephra")(8, 3), 4)
         Assert.Equal(CurvaVul.Tipo_Intensidad.Espesor, ceniza.intensidad)
+    End Sub
+
+    <Fact>
+    Public Sub Vulnerabilidad2_LognormalConLosParametrosDeLaBase()
+        Dim curva As New CurvaVul With {.IdCurva = "MR_3P", .TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_2, .NoPuntos = 10, .delta = 0.5}
+        carga.carga_parametros_vulnerabilidad(curva)
+        curva.Calc_Vulnerabilidad()
+        ' Half at beta_fis 3 (7th point) and at beta_hum 3.5 (8th point).
+        Assert.Equal(0.5, curva.result("curva_vulnerabilidad_fis")(6, 1), 3)
+        Assert.Equal(0.5, curva.result("curva_vulnerabilidad_hum")(7, 1), 3)
     End Sub
 
     <Fact>

@@ -71,6 +71,10 @@ Public Class SismoTests
             Dim sd As Single = fis(10, 0)
             f.ComboBox_Intensidad.SelectedIndex = CurvaVul.Tipo_Intensidad.Sd_inelastico
             Assert.Equal(sd / 1.22, CurvaDe(f).result("curva_capa_vulnerabilidad_fis")(10, 0), 4)
+            ' Through the inelastic Sa and back to the displacement it started from.
+            f.ComboBox_Intensidad.SelectedIndex = CurvaVul.Tipo_Intensidad.Sa_inelastico
+            f.ComboBox_Intensidad.SelectedIndex = CurvaVul.Tipo_Intensidad.Desplazamiento_maximo
+            Assert.Equal(sd, CurvaDe(f).result("curva_capa_vulnerabilidad_fis")(10, 0), 3)
             Assert.Equal(CurvaVul.Tipo_unidad.cm, f.ComboBox_Unidad.SelectedIndex)
             f.ComboBox_Unidad.SelectedIndex = CurvaVul.Tipo_unidad.m
             Assert.Equal(CurvaVul.Tipo_unidad.m, CurvaDe(f).unidades)
