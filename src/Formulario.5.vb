@@ -100,20 +100,20 @@ Partial Public Class Formulario
     Private Sub viento_flujo()
 
         curva.Cal_viento_flujo()
-        ' Wind and debris flow each read their own unit combo. As with floods, no selection (-1+5)
-        ' and index 0 (0+4) both give unit 4.
-        curva.unidades = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento, Combo_Viento_unid.SelectedIndex + IIf(Combo_Viento_unid.SelectedIndex = -1, 5, 4), Combo_Flujo_unid.SelectedIndex + IIf(Combo_Flujo_unid.SelectedIndex = -1, 5, 4))
-
-        ' Here unidades is treated as 1-based, so unit 4 selects index 3 of the shared combo.
-        ComboBox_Unidad.SelectedIndex = curva.unidades - 1
+        ' Wind and debris flow each read their own unit combo. As with floods, no selection (-1+4)
+        ' and index 0 (0+3) both give m_s, and index 1 gives km_h.
+        curva.unidades = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento, Combo_Viento_unid.SelectedIndex + IIf(Combo_Viento_unid.SelectedIndex = -1, 4, 3), Combo_Flujo_unid.SelectedIndex + IIf(Combo_Flujo_unid.SelectedIndex = -1, 4, 3))
 
         If ToolStripButton_Vul_Fis.Checked Then GraficaVul.ChartData = curva.result.Item("vul_fis_viento_flujo")
         If Not ToolStripButton_Vul_Fis.Checked Then GraficaVul.ChartData = curva.result.Item("vul_hum_viento_flujo")
         GroupBox_grafica_vul.Visible = True
 
+        ' As with floods, the shared combos are filled from the curve only while nothing is
+        ' selected, and their indices are the enum values. The unit goes first: the intensity
+        ' combo's handler copies the unit combo into curva.unidades.
         If ComboBox_Unidad.SelectedIndex = -1 Then
-            ComboBox_Intensidad.SelectedIndex = curva.intensidad - 1
-            ComboBox_Unidad.SelectedIndex = curva.unidades - 1
+            ComboBox_Unidad.SelectedIndex = curva.unidades
+            ComboBox_Intensidad.SelectedIndex = curva.intensidad
         End If
 
         Dim coleccion As Collection = curva.parametros.Item("param_viento_flujo")

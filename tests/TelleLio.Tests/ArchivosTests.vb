@@ -20,8 +20,22 @@ Public Class ArchivosTests
             EligeCurva(f, 5, "PCR_6P")
             Guarda(f, Path.Combine(carpeta, "desliza.fvu"))
 
-            Abre(f, carpeta, "sismo.fvu")
+            ' The wind panel: 0.5 at the typed mean velocity, here the 11th point, with air at 1.2.
+            Abre(f, carpeta, "viento.fvu")
             Assert.Equal(New Object() {"desliza.fvu", "flujo.fvu", "inunda.fvu", "sismo.fvu", "viento.fvu"}, f.ListBox7.Items.Cast(Of Object).ToArray)
+            Assert.True(f.GroupBox_Viento_fis.Visible And f.GroupBox_vul_fis.Visible)
+            Dim paso As Single = CurvaDe(f).delta
+            Escribe(f.TextBox_Viento_g, (10 * paso).ToString)
+            Assert.Equal(0.5, CurvaDe(f).result("vul_fis_viento_flujo")(10, 1), 3)
+            ' The file gave no unit: the shared combos take the wind curve's, and then keep the user's.
+            Assert.Equal({CInt(CurvaVul.Tipo_Intensidad.Velocidad_maxima), CurvaVul.Tipo_unidad.m_s}, {f.ComboBox_Intensidad.SelectedIndex, f.ComboBox_Unidad.SelectedIndex})
+            Assert.Equal(CurvaVul.Tipo_unidad.m_s, CurvaDe(f).unidades)
+            f.ComboBox_Unidad.SelectedIndex = CurvaVul.Tipo_unidad.km_h
+            Desplaza(f.HScrollBar_Viento_Curv, 50)
+            Assert.Equal(CurvaVul.Tipo_unidad.km_h, f.ComboBox_Unidad.SelectedIndex)
+            Assert.Equal(5.0, CurvaDe(f).parametros("param_viento_flujo")("desv"))
+
+            Abre(f, carpeta, "sismo.fvu")
             Assert.True(f.GroupBoxSismo.Visible And f.GroupBox_Arch_fvu.Visible)
             Assert.Equal(0.45, CDbl(f.TextBox_Capa_Say.Text), 4)
             Assert.Equal(New String() {"Muro de prueba", "Ana", "Barrio"}, {f.Nombre_Curva.Text, f.Creador.Text, f.Proyecto.Text})
@@ -31,15 +45,6 @@ Public Class ArchivosTests
             Assert.Equal(-1, CurvaDe(f).TipoCurva)
             Assert.True(f.GroupBox_Inunda_fis.Visible)
             Assert.Equal("0.6", f.TextBox_delta.Text)
-
-            ' The wind panel: 0.5 at the typed mean velocity, here the 11th point, with air at 1.2.
-            Abre(f, carpeta, "viento.fvu")
-            Assert.True(f.GroupBox_Viento_fis.Visible And f.GroupBox_vul_fis.Visible)
-            Dim paso As Single = CurvaDe(f).delta
-            Escribe(f.TextBox_Viento_g, (10 * paso).ToString)
-            Assert.Equal(0.5, CurvaDe(f).result("vul_fis_viento_flujo")(10, 1), 3)
-            Desplaza(f.HScrollBar_Viento_Curv, 50)
-            Assert.Equal(5.0, CurvaDe(f).parametros("param_viento_flujo")("desv"))
 
             Abre(f, carpeta, "flujo.fvu")
             Assert.True(f.GroupBox_Flujos_fis.Visible)
