@@ -39,9 +39,7 @@ Partial Public Class Formulario
         ''  inserto la ruta del ejecutable en el registro
         archivo = "Software\" & "WELTEZO\" & My.Application.Info.AssemblyName
         Dim ruta As String
-        ' The path recorded is the working directory, which can differ from the executable's
-        ' DirectoryPath.
-        ruta = Directory.GetCurrentDirectory
+        ruta = My.Application.Info.DirectoryPath
         ' OpenSubKey opens the key read-only, so every write below goes through CreateSubKey,
         ' which also opens an existing key for writing.
         Dim key As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(archivo)
@@ -50,29 +48,33 @@ Partial Public Class Formulario
                Microsoft.Win32.RegistryKeyPermissionCheck.Default)
             ' Guardo la ruta de el archivo ejecutable
             regkey.SetValue("Path", ruta)
+            regkey.Close()
         Else
             If IsNothing(key.GetValue("Path")) Then
                 Dim regkey As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(archivo, _
                Microsoft.Win32.RegistryKeyPermissionCheck.Default)
                 ' Guardo la ruta de el archivo ejecutable
                 regkey.SetValue("Path", ruta)
+                regkey.Close()
             Else
                 Dim path1 As String = key.GetValue("Path").ToString
 
                 ' The registry value is rewritten only when the stored path does not start with
-                ' the current directory, and the stored trailing backslash is kept; for example,
-                ' with "C:\Old\" stored and a current directory of "C:\New", "C:\New\" is written.
+                ' the program's folder, and the stored trailing backslash is kept; for example,
+                ' with "C:\Old\" stored and the program in "C:\New", "C:\New\" is written.
                 If Not path1.StartsWith(ruta) Then
                     If path1.Substring(path1.Length - 1).Equals("\") Then
                         Dim regkey As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(archivo, _
                        Microsoft.Win32.RegistryKeyPermissionCheck.Default)
                         ' Guardo la ruta de el archivo ejecutable
                         regkey.SetValue("Path", ruta & "\")
+                        regkey.Close()
                     Else
                         Dim regkey As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(archivo, _
                        Microsoft.Win32.RegistryKeyPermissionCheck.Default)
                         ' Guardo la ruta de el archivo ejecutable
                         regkey.SetValue("Path", ruta & "")
+                        regkey.Close()
                     End If
                 End If
             End If

@@ -179,8 +179,9 @@ Partial Public Class Formulario
 
         With ListBox_Archivos
 
-            ' This needs a selected entry that contains a comma. The text from the first comma on
-            ' is kept and the new factor replaces what came before it.
+            ' With no entry selected there is no factor to replace. The text from the selected
+            ' entry's first comma on is kept and the new factor replaces what came before it.
+            If .SelectedIndex = -1 Then Exit Sub
             .Items(.SelectedIndex) = TextBox_Pond_Fact.Text + .SelectedItem.ToString.Substring(.SelectedItem.ToString.IndexOf(","))
 
         End With
@@ -216,9 +217,8 @@ Partial Public Class Formulario
         ' During Scroll the moving bar's Value still holds the old position.
         sender.Value = e.NewValue
 
-        ' Collection.Remove raises an error when the key is missing, so param_capa with Curv1 and
-        ' Curv2 must already exist (built by parametros_Capa_KeyDown) before these bars are
-        ' scrolled.
+        ' Before a code level is chosen there is no param_capa to update.
+        If Not curva.parametros.Contains("param_capa") Then Exit Sub
         curva.parametros("param_capa").Remove("Curv1")
         curva.parametros("param_capa").add(HScrollBar_Capa_Curvp.Value / 10, "Curv1")
 

@@ -185,7 +185,7 @@ Partial Public Class Formulario
     ''' </summary>
     Private Sub Ajusta_curva(ByRef curva_vul(,) As Single, ByVal sdr As Object)
         ' inicializa los Hscrolls
-        HScrollBar_Ajusta_int.Minimum = curva_vul(0, 0)
+        HScrollBar_Ajusta_int.Minimum = curva_vul(0, 0) * 100
         HScrollBar_Ajusta_int.Maximum = curva_vul(UBound(curva_vul, 1), 0) * 100
         TextBox_Ajusta_int.Text = curva_vul(HScrollBar_Ajuste_punto.Value, 0)
         Dim miu_beta() As Single = IIf(ToolStripButton_Vul_Fis.Checked, curva.Param_Sigma_fis, curva.Param_Sigma_hum)

@@ -53,6 +53,7 @@ Public Class ModosTests
             Dim fis(,) As Single = CurvaDe(f).result("Curv_Vul_Fis")
             ' Row 2 of a new table: intensity 2·0.5, damage 1/5, deviation half of that.
             Assert.Equal({1.0!, 0.2!, 0.1!}, {fis(2, 0), fis(2, 1), fis(2, 3)})
+            f.DataGridView_vul_puntos_fis.Rows(0).Cells(0).Value = 0.2
             f.DataGridView_vul_puntos_fis.Rows(2).Cells(1).Value = 0.6
             Invoca(f.DataGridView_vul_puntos_fis, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal(0.6!, CurvaDe(f).result("Curv_Vul_Fis")(2, 1))
@@ -64,6 +65,8 @@ Public Class ModosTests
             f.TabControl_Vul_puntos.SelectedIndex = 0
 
             Desplaza(f.HScrollBar_Ajuste_punto, 3)
+            ' The intensity bar works in hundredths from the first point's 0.2.
+            Assert.Equal(20, f.HScrollBar_Ajusta_int.Minimum)
             Desplaza(f.VScrollBar_Ajusta_daño, 700)
             Assert.Equal(0.7!, CurvaDe(f).result("Curv_Vul_Fis")(3, 1))
             Assert.Equal("0.7", f.DataGridView_vul_puntos_fis.Rows(3).Cells(1).Value.ToString)
