@@ -423,7 +423,7 @@ Public Class CurvaVul
     ''' <summary>
     ''' Combines curves read from files as a weighted sum of column 1. Weights are not normalized,
     ''' so they must add up to 1 to give an average. Returns Nothing after a message when the curves
-    ''' differ in intensity, point count, start or step.
+    ''' differ in intensity, point count, start or step, and Nothing when fewer than two are given.
     ''' </summary>
     Public Function Cal_Vul_Ponerada(ByVal Archivos() As String, ByVal ponderacion() As Single) As CurvaVul
 
@@ -434,6 +434,8 @@ Public Class CurvaVul
         Dim curvaResult As New CurvaVul
         Dim seleccion As Boolean = True
 
+        ' Metadata comes from the second curve, so at least two files are needed.
+        If UBound(Archivos) < 1 Then Return Nothing
         ReDim M_Vul_ponderada(1, -1) : ReDim M_Vul_ponderada_hum(1, -1)
 
         For i = 0 To UBound(curvas)
@@ -491,8 +493,7 @@ Public Class CurvaVul
 
         Next
 
-        ' Metadata comes from the second curve, so at least two files are needed. ponderacion
-        ' needs one entry per file.
+        ' Metadata comes from the second curve. ponderacion needs one entry per file.
         curvaResult.TipoAmenaza = curvas(1).TipoAmenaza
         ' The result holds only Curv_Vul_Fis and Curv_Vul_Hum, the results of a curve by points.
         curvaResult.TipoCurva = Tipo_Curva.Por_puntos

@@ -57,6 +57,8 @@ Partial Public Class Formulario
         Dim archivo As New ArchivosASCII
         Dim arc_pred As String
         Dim arc_aux As String
+        ' Before any curve is computed there is nothing to write.
+        If curva.result.Count = 0 Then Exit Sub
         ' Proposed file name is the first letter of the threat type, an underscore, the curve name
         ' and the units in parentheses, e.g. Sismo, "Muro", g gives "S_Muro(g)".
         arc_pred = curva.TipoAmenaza.ToString().Substring(0, 1) & "_" & curva.NombreCurva & "(" & curva.unidades.ToString & ")"

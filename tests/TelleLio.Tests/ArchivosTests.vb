@@ -6,6 +6,9 @@ Public Class ArchivosTests
     Public Sub GuardarYAbrir_CurvasDeLaBaseConSusDatos()
         Dim carpeta As String = CarpetaTemporal()
         Using f As Formulario = AbreFormulario()
+            ' Before any curve there is nothing to save.
+            Guarda(f, Path.Combine(carpeta, "vacia.fvu"))
+            Assert.False(File.Exists(Path.Combine(carpeta, "vacia.fvu")))
             EligeCurva(f, 0, "MR_3P")
             f.Nombre_Curva.Text = "Muro de prueba"
             f.Creador.Text = "Ana"

@@ -101,6 +101,13 @@ Public Class ModosTests
 
             f.ToolStripButton_pondera.PerformClick()
             Escribe(f.TextBoxDir, carpeta)
+            ' With fewer than two files there is nothing to weigh.
+            Dim antes As CurvaVul = CurvaDe(f)
+            ConDialogo(Sub() f.Button_Pond_Calc.PerformClick(), Function(d)
+                                                                   d.AcceptButton.PerformClick()
+                                                                   Return d.Text
+                                                               End Function)
+            Assert.Same(antes, CurvaDe(f))
             For Each archivo As String In {"a.fvu", "b.fvu", "c.fvu"}
                 f.ListBox7.SelectedItem = archivo
                 Pulsa(f.ListBox7)
