@@ -15,6 +15,10 @@ Partial Public Class Formulario
     Private Sub Vulnerabilidad()
 
         curva.Calc_Vulnerabilidad()
+        ' The boxes show the curve's own points and step (an opened curve brings its own), since
+        ' the next edit copies them back into the curve.
+        TextBox_NoPuntos.Text = curva.NoPuntos
+        TextBox_delta.Text = curva.delta
         GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked, curva.result.Item("curva_vulnerabilidad_fis"), curva.result.Item("curva_vulnerabilidad_hum"))
         GroupBox_grafica_vul.Visible = True
         ' The series labels are set only after ChartData is assigned, so they apply to the grid

@@ -67,11 +67,13 @@ Public Class ArchivosTests
         Using f As Formulario = AbreFormulario()
             f.ToolStripButton_grafica.PerformClick()
             f.ComboAmenaza.SelectedIndex = 1
+            Escribe(f.TextBox_delta, "0.2")
             Desplaza(f.HScrollBar_vul_miu_fis, 60)
             Dim claves As String() = {"media_fis", "desviacion_fis", "daño_fis_max", "media_hum", "desviacion_hum", "daño_hum_max"}
             Dim parametros As Single() = claves.Select(Function(c) CSng(CurvaDe(f).parametros("param_vul")(c))).ToArray
             Dim fis(,) As Single = CurvaDe(f).result("curva_vulnerabilidad_fis")
             Guarda(f, Path.Combine(carpeta, "inunda_grafica.fvu"))
+            Escribe(f.TextBox_delta, "0.1")
             f.ToolStripButton_grafica.PerformClick()
 
             Abre(f, carpeta, "inunda_grafica.fvu")
@@ -79,6 +81,9 @@ Public Class ArchivosTests
             Assert.Equal(fis, CurvaDe(f).result("curva_vulnerabilidad_fis"))
             Assert.Same(CurvaDe(f).result("curva_vulnerabilidad_fis"), f.GraficaVul.ChartData)
             Assert.True(f.GroupBox_vul_fis.Visible And Not f.GroupBox_Inunda_fis.Visible)
+            ' The next edit keeps the opened curve's step.
+            Desplaza(f.HScrollBar_vul_max_fis, 80)
+            Assert.Equal(0.2!, CurvaDe(f).delta)
         End Using
     End Sub
 
