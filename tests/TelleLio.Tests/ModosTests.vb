@@ -101,12 +101,14 @@ Public Class ModosTests
 
             f.ToolStripButton_pondera.PerformClick()
             Escribe(f.TextBoxDir, carpeta)
+            ' Calcular, accepting the name it asks for the weighted curve.
+            Dim calcula As Action = Sub() ConDialogo(Sub() f.Button_Pond_Calc.PerformClick(), Function(d)
+                                                                                                d.AcceptButton.PerformClick()
+                                                                                                Return d.Text
+                                                                                            End Function)
             ' With fewer than two files there is nothing to weigh.
             Dim antes As CurvaVul = CurvaDe(f)
-            ConDialogo(Sub() f.Button_Pond_Calc.PerformClick(), Function(d)
-                                                                   d.AcceptButton.PerformClick()
-                                                                   Return d.Text
-                                                               End Function)
+            calcula()
             Assert.Same(antes, CurvaDe(f))
             For Each archivo As String In {"a.fvu", "b.fvu", "c.fvu"}
                 f.ListBox7.SelectedItem = archivo
@@ -129,10 +131,7 @@ Public Class ModosTests
                 f.TextBox_Pond_Fact.Text = "0.5"
                 Invoca(f.TextBox_Pond_Fact, "OnLostFocus", EventArgs.Empty)
             Next
-            ConDialogo(Sub() f.Button_Pond_Calc.PerformClick(), Function(d)
-                                                                   d.AcceptButton.PerformClick()
-                                                                   Return d.Text
-                                                               End Function)
+            calcula()
             Dim ponderada As CurvaVul = CurvaDe(f)
             Dim b(,) As Single = ponderada.result("Curv_Vul_Fis")
             Assert.Same(b, f.GraficaVul.ChartData)
