@@ -1,11 +1,4 @@
-Imports System
 Imports System.IO
-Imports System.Math
-Imports System.Windows.Forms
-Imports VB = Microsoft.VisualBasic
-Imports Microsoft
-Imports System.Array
-Imports System.DateTime
 
 Public Class ArchivosASCII
 

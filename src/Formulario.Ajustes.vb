@@ -1,5 +1,4 @@
 Partial Public Class Formulario
-    Inherits System.Windows.Forms.Form
 
     Private Sub Actualiza_param_viento_flujo(Optional ByVal hsc As HScrollBar = Nothing, Optional ByVal e As ScrollEventArgs = Nothing)
         Dim param As New Collection

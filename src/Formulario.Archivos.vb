@@ -1,15 +1,8 @@
-Option Strict Off
-Option Explicit On
-
 Imports VB = Microsoft.VisualBasic
-Imports System.IO
 Imports System.Math
-Imports vtchart = AxVtChart.AxVtChart
-Imports Microsoft.Office.Interop
 
 
 Partial Public Class Formulario
-  Inherits System.Windows.Forms.Form
 
   ''' <summary>
   ''' Binds F1 help on each control to a topic id in Manual.chm, which is looked up in the

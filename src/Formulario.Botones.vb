@@ -1,5 +1,4 @@
 Partial Public Class Formulario
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Shared by both buttons; whichever is checked disables the other, so chart and points mode

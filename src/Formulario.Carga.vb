@@ -1,7 +1,6 @@
 Imports System.IO
 Imports Microsoft.Win32
 Partial Public Class Formulario
-    Inherits System.Windows.Forms.Form
 
     Private Sub Formulario_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim lista As New ArrayList

@@ -1,12 +1,4 @@
-Imports System.Data.SqlClient
-
-Imports Microsoft.Office.Interop
-Imports Microsoft.Office.Interop.Excel
-
-Imports VtChartLib6
-
 Partial Public Class Formulario
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Plots the curve for whichever of the physical or human toggles is active, and copies the

@@ -1,8 +1,4 @@
-Imports VB = Microsoft.VisualBasic
-Imports Microsoft.Office.Interop
-
 Partial Public Class Formulario
-    Inherits System.Windows.Forms.Form
 
 
     Private Sub Combo_Codigo_curva_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboCurvas2.SelectedIndexChanged
