@@ -352,8 +352,6 @@ Public Class ArchivosASCII
         Dim leer As String
         Dim leer2() As String
         Dim i As Integer
-        Dim i_amenaza As CurvaVul.Tipo_Amenaza
-        Dim i_tipocurva As CurvaVul.Tipo_Curva
         Dim datos_fis(,), datos_hum(,) As Single
         Dim param_vul, param_hum, param_inunda, param_capa As Collection
 

@@ -8,7 +8,6 @@ Public Class ArchivosBinarios
     Private str_20(19) As Char
     Private str_50(49) As Char
     Private str_100(99) As Char
-    Dim length As Integer
 
 
     ''' <summary>
@@ -74,7 +73,6 @@ Public Class ArchivosBinarios
     Public Sub LeeParametros(ByRef curva As CurvaVul, ByVal path As String)
 
         Dim archivo As System.IO.FileStream = New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        Dim listaFinal As Collection = New Collection
         Dim flujo_lec As System.IO.BinaryReader = New System.IO.BinaryReader(archivo)
 
         Select Case curva.TipoAmenaza
@@ -244,7 +242,6 @@ Public Class ArchivosBinarios
 
 
         Dim archivo As System.IO.FileStream = New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        Dim listaFinal As New Collection
         Dim flujo_lec As System.IO.BinaryReader = New System.IO.BinaryReader(archivo)
         Dim ii As Integer
 

@@ -157,8 +157,6 @@ Partial Public Class Formulario
         If Not ToolStripButton_Vul_Fis.Checked Then GraficaVul.ChartData = curva.result.Item("vul_hum_tephra")
         GroupBox_grafica_vul.Visible = True
 
-        Dim coleccion As Collection = curva.parametros.Item("param_ceniza")
-
     End Sub
 
     ''' <summary>
