@@ -444,10 +444,10 @@ Public Class CurvaVul
 
             ' Each curve is compared with the one before it, so passing the loop means all curves
             ' share the four values.
-            If i >= 1 Then seleccion = IIf(curvas(i - 1).intensidad = curvas(i).intensidad, True, False)
-            If i >= 1 Then seleccion = seleccion And IIf(curvas(i - 1).NoPuntos = curvas(i).NoPuntos, True, False)
-            If i >= 1 Then seleccion = seleccion And IIf(curvas(i - 1).Int_minima = curvas(i).Int_minima, True, False)
-            If i >= 1 Then seleccion = seleccion And IIf(curvas(i - 1).delta = curvas(i).delta, True, False)
+            If i >= 1 Then seleccion = curvas(i - 1).intensidad = curvas(i).intensidad
+            If i >= 1 Then seleccion = seleccion And curvas(i - 1).NoPuntos = curvas(i).NoPuntos
+            If i >= 1 Then seleccion = seleccion And curvas(i - 1).Int_minima = curvas(i).Int_minima
+            If i >= 1 Then seleccion = seleccion And curvas(i - 1).delta = curvas(i).delta
 
             If Not seleccion Then
                 MsgBox("Una o mas curvas no tiene la misma intensidad y/o unidades", MsgBoxStyle.Information)

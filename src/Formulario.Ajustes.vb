@@ -213,7 +213,7 @@ Partial Public Class Formulario
     End Sub
 
     Private Sub Check_ajusta(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_Ajusta.CheckedChanged
-        GroupBox_Ajusta.Visible = IIf(CheckBox_Ajusta.Checked, True, False)
+        GroupBox_Ajusta.Visible = CheckBox_Ajusta.Checked
 
         TabCurva.Left = IIf(CheckBox_Ajusta.Checked And ToolStripButton_Vul_Fis.Checked, 10, 100)
         ' Shifts are equal and opposite, so checking and then unchecking returns each box to where

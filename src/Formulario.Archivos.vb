@@ -148,7 +148,7 @@ Partial Public Class Formulario
     ListBox7.Items.AddRange(listado.CargaListaFiles(TextBoxDir.Text, "fvu"))
     ' The list is disabled when its first entry is the placeholder text, so the placeholder cannot
     ' be clicked and loaded as a file.
-    ListBox7.Enabled = CBool(IIf(ListBox7.Items(0) = "Lista Archivos *.fvu", False, True))
+    ListBox7.Enabled = ListBox7.Items(0) <> "Lista Archivos *.fvu"
   End Sub
 
   Private Sub Lista_Directorios_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox8.Click
@@ -159,7 +159,7 @@ Partial Public Class Formulario
     ListBox8.Items.AddRange(listado.CargaListaDir(TextBoxDir.Text))
     ListBox7.Items.Clear()
     ListBox7.Items.AddRange(listado.CargaListaFiles(TextBoxDir.Text, "fvu"))
-    ListBox7.Enabled = CBool(IIf(ListBox7.Items(0) = "Lista Archivos *.fvu", False, True))
+    ListBox7.Enabled = ListBox7.Items(0) <> "Lista Archivos *.fvu"
   End Sub
 
   Private Sub Lista_Archivos_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox7.Click
@@ -212,8 +212,8 @@ Partial Public Class Formulario
       Else 'no es por puntos
         ' The earthquake panel appears only for earthquake curves other than Vulnerabilidad_1. The
         ' next line shows the vulnerability panel in exactly the opposite case.
-        GroupBoxSismo.Visible = IIf((curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And curva.TipoCurva <> CurvaVul.Tipo_Curva.Vulnerabilidad_1), True, False)
-        GroupBoxVul.Visible = IIf((curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And curva.TipoCurva <> CurvaVul.Tipo_Curva.Vulnerabilidad_1), False, True)
+        GroupBoxSismo.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And curva.TipoCurva <> CurvaVul.Tipo_Curva.Vulnerabilidad_1
+        GroupBoxVul.Visible = Not (curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And curva.TipoCurva <> CurvaVul.Tipo_Curva.Vulnerabilidad_1)
         GroupBox_vul_puntos.Visible = False
         GroupBox_grafica_vul.Visible = True
 
@@ -239,12 +239,12 @@ Partial Public Class Formulario
         End Select
         ' The physical vulnerability panel is shown for generic curves and both vulnerability
         ' types, whatever the hazard.
-        GroupBox_vul_fis.Visible = IIf((curva.TipoCurva = CurvaVul.Tipo_Curva.generica Or _
-          (curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1 Or _
-          curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_2)), True, False)
-        GroupBox_Inunda_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And curva.TipoCurva <> CurvaVul.Tipo_Curva.Vulnerabilidad_1, True, False)
-        GroupBox_Viento_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento, True, False)
-        GroupBox_Flujos_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos, True, False)
+        GroupBox_vul_fis.Visible = curva.TipoCurva = CurvaVul.Tipo_Curva.generica Or _
+          curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1 Or _
+          curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_2
+        GroupBox_Inunda_fis.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And curva.TipoCurva <> CurvaVul.Tipo_Curva.Vulnerabilidad_1
+        GroupBox_Viento_fis.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento
+        GroupBox_Flujos_fis.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
 
       End If
       Nombre_Curva.Text = curva.NombreCurva
@@ -285,12 +285,12 @@ Partial Public Class Formulario
             Sismo_capacidad()
             ' IIf evaluates both arguments, so both the physical and human results are fetched
             ' before one is charted.
-            GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked = True, curva.result("curva_capa_vulnerabilidad_fis"), curva.result("curva_capa_vulnerabilidad_hum"))
+            GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked, curva.result("curva_capa_vulnerabilidad_fis"), curva.result("curva_capa_vulnerabilidad_hum"))
           Case CurvaVul.Tipo_Curva.Fragilidad
           Case CurvaVul.Tipo_Curva.Por_puntos
           Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.generica
             Vulnerabilidad()
-            GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked = True, curva.result("curva_vulnerabilidad_fis"), curva.result("curva_vulnerabilidad_hum"))
+            GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked, curva.result("curva_vulnerabilidad_fis"), curva.result("curva_vulnerabilidad_hum"))
         End Select
 
 

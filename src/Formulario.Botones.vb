@@ -6,23 +6,23 @@ Partial Public Class Formulario
     ''' </summary>
     Private Sub Button_Puntos_Grafica_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton_puntos.Click, ToolStripButton_grafica.Click
         If sender.name = "ToolStripButton_grafica" Then
-            ToolStripButton_grafica.Checked = IIf(Not ToolStripButton_grafica.Checked, True, False)
-            ToolStripButton_puntos.Enabled = IIf(ToolStripButton_grafica.Checked, False, True)
-            ComboCurvas2.Enabled = IIf(ToolStripButton_grafica.Checked And ComboAmenaza.SelectedIndex >= 0, True, False)
+            ToolStripButton_grafica.Checked = Not ToolStripButton_grafica.Checked
+            ToolStripButton_puntos.Enabled = Not ToolStripButton_grafica.Checked
+            ComboCurvas2.Enabled = ToolStripButton_grafica.Checked And ComboAmenaza.SelectedIndex >= 0
         Else
-            ToolStripButton_puntos.Checked = IIf(Not ToolStripButton_puntos.Checked, True, False)
-            ToolStripButton_grafica.Enabled = IIf(ToolStripButton_puntos.Checked, False, True)
+            ToolStripButton_puntos.Checked = Not ToolStripButton_puntos.Checked
+            ToolStripButton_grafica.Enabled = Not ToolStripButton_puntos.Checked
 
-            ComboCurvas2.Enabled = IIf(ToolStripButton_puntos.Checked And ComboAmenaza.SelectedIndex >= 0, True, False)
+            ComboCurvas2.Enabled = ToolStripButton_puntos.Checked And ComboAmenaza.SelectedIndex >= 0
         End If
         ' 4 sends Button_Vul_Fisica_Click to the chart branch and 5 to the points-tab branch.
         curva.TipoCurva = IIf(ToolStripButton_grafica.Checked, 4, 5)
         ' Opening and weighting stay disabled while either chart or points mode is on.
-        ToolStripButton_abrir.Enabled = IIf(ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked, False, True)
-        ToolStripButton_pondera.Enabled = IIf(ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked, False, True)
+        ToolStripButton_abrir.Enabled = Not (ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked)
+        ToolStripButton_pondera.Enabled = Not (ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked)
 
 
-        GroupBoxVul.Visible = IIf(ToolStripButton_grafica.Checked Or ToolStripButton_puntos.Checked, True, False)
+        GroupBoxVul.Visible = ToolStripButton_grafica.Checked Or ToolStripButton_puntos.Checked
         GroupBoxSismo.Visible = False
         GroupBox_Inunda_fis.Visible = False
         GroupBox_Inunda_hum.Visible = False
@@ -32,15 +32,15 @@ Partial Public Class Formulario
         GroupBox_Flujos_fis.Visible = False
         GroupBox_FlujoViento_hum.Visible = False
 
-        GroupBox_vul_puntos.Visible = IIf(ToolStripButton_grafica.Checked, False, True)
+        GroupBox_vul_puntos.Visible = Not ToolStripButton_grafica.Checked
 
-        GroupBox_Ajusta.Visible = IIf(ToolStripButton_puntos.Checked, True, False)
+        GroupBox_Ajusta.Visible = ToolStripButton_puntos.Checked
 
         GroupBox_Ajusta.Left = IIf(ToolStripButton_puntos.Checked, 844, 954)
-        GroupBox_vul_fis.Visible = IIf(ToolStripButton_Vul_Fis.Checked And ToolStripButton_grafica.Checked, True, False)
-        GroupBox_vul_hum.Visible = IIf(ToolStripButton_Vul_Hum.Checked And ToolStripButton_grafica.Checked, True, False)
+        GroupBox_vul_fis.Visible = ToolStripButton_Vul_Fis.Checked And ToolStripButton_grafica.Checked
+        GroupBox_vul_hum.Visible = ToolStripButton_Vul_Hum.Checked And ToolStripButton_grafica.Checked
 
-        GroupBox_grafica_vul.Visible = IIf(ToolStripButton_grafica.Checked Or ToolStripButton_puntos.Checked, True, False)
+        GroupBox_grafica_vul.Visible = ToolStripButton_grafica.Checked Or ToolStripButton_puntos.Checked
         GroupBox_grafica_vul.Left = 431
         If ToolStripButton_grafica.Checked Then
             ' Replots the current curve by running the scroll handler with the present scrollbar
@@ -116,7 +116,7 @@ Partial Public Class Formulario
 
         ' A first item equal to the placeholder text disables the list; Items(0) requires at least
         ' one item.
-        ListBox7.Enabled = IIf(ListBox7.Items(0) = "Lista Archivos *.fvu", False, True)
+        ListBox7.Enabled = ListBox7.Items(0) <> "Lista Archivos *.fvu"
     End Sub
 
     Private Sub Button_Elimina_ArchPond_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Elimina_ArchPond.Click
@@ -138,23 +138,23 @@ Partial Public Class Formulario
     ''' other unchecked and enabled.
     ''' </summary>
     Private Sub Button_Vul_Fisica_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton_Vul_Fis.Click, ToolStripButton_Vul_Hum.Click
-        ToolStripButton_Vul_Fis.Checked = IIf(sender.name = "ToolStripButton_Vul_Fis", True, False)
-        ToolStripButton_Vul_Fis.Enabled = IIf(sender.name = "ToolStripButton_Vul_Fis", False, True)
-        ToolStripButton_Vul_Hum.Checked = IIf(sender.name = "ToolStripButton_Vul_Fis", False, True)
-        ToolStripButton_Vul_Hum.Enabled = IIf(sender.name = "ToolStripButton_Vul_Fis", True, False)
-        ToolStripButton_Vul_Hum.Enabled = IIf(sender.name = "ToolStripButton_Vul_Fis", True, False)
+        ToolStripButton_Vul_Fis.Checked = sender.name = "ToolStripButton_Vul_Fis"
+        ToolStripButton_Vul_Fis.Enabled = sender.name <> "ToolStripButton_Vul_Fis"
+        ToolStripButton_Vul_Hum.Checked = sender.name <> "ToolStripButton_Vul_Fis"
+        ToolStripButton_Vul_Hum.Enabled = sender.name = "ToolStripButton_Vul_Fis"
+        ToolStripButton_Vul_Hum.Enabled = sender.name = "ToolStripButton_Vul_Fis"
 
-        GroupBoxSismo.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And ToolStripButton_Vul_Fis.Checked And Not ToolStripButton_pondera.Checked And Not curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos, True, False)
-        GroupBoxVul.Visible = IIf(Not ToolStripButton_Vul_Fis.Checked Or Not curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo, True, False)
-        GroupBox_Inunda_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And ToolStripButton_Vul_Fis.Checked And Not curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos, True, False)
+        GroupBoxSismo.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And ToolStripButton_Vul_Fis.Checked And Not ToolStripButton_pondera.Checked And Not curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos
+        GroupBoxVul.Visible = Not ToolStripButton_Vul_Fis.Checked Or Not curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo
+        GroupBox_Inunda_fis.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And ToolStripButton_Vul_Fis.Checked And Not curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos
 
 
-        GroupBox_vul_fis.Visible = IIf(ToolStripButton_Vul_Fis.Checked And curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1, True, False)
+        GroupBox_vul_fis.Visible = ToolStripButton_Vul_Fis.Checked And curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1
 
-        GroupBox_Sismo_hum.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And Not ToolStripButton_Vul_Fis.Checked And Not ToolStripButton_pondera.Checked And Not curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos, True, False)
-        GroupBox_Inunda_hum.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And Not ToolStripButton_Vul_Fis.Checked And Not curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos, True, False)
+        GroupBox_Sismo_hum.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And Not ToolStripButton_Vul_Fis.Checked And Not ToolStripButton_pondera.Checked And Not curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos
+        GroupBox_Inunda_hum.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion And Not ToolStripButton_Vul_Fis.Checked And Not curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos
 
-        GroupBox_vul_hum.Visible = IIf(ToolStripButton_Vul_Hum.Checked And curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1, True, False)
+        GroupBox_vul_hum.Visible = ToolStripButton_Vul_Hum.Checked And curva.TipoCurva = CurvaVul.Tipo_Curva.Vulnerabilidad_1
 
         GroupBox_grafica_vul.Left = IIf(curva.TipoCurva = CurvaVul.Tipo_Curva.Capacidad And ToolStripButton_Vul_Fis.Checked And Not ToolStripButton_pondera.Checked, 529, 449)
         ' IIf evaluates both branches, so both the physical and the human key must exist in

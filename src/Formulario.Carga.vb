@@ -24,7 +24,7 @@ Partial Public Class Formulario
         ListBox7.Items.AddRange(listado.CargaListaFiles(TextBoxDir.Text, "fvu")) 'filtro fvu
         ' Item(0) requires at least one entry. The list is disabled when that entry is the
         ' placeholder text.
-        ListBox7.Enabled = IIf(ListBox7.Items.Item(0) = "Lista Archivos *.fvu", False, True)
+        ListBox7.Enabled = ListBox7.Items.Item(0) <> "Lista Archivos *.fvu"
         Left = (Screen.PrimaryScreen.Bounds.Width - Width) / 2
         Top = (Screen.PrimaryScreen.Bounds.Height - Height) / 2
         '' Compruebo que existe el archivo con el acuerdo de liciencia

@@ -165,12 +165,12 @@ Partial Public Class Formulario
     ''' </summary>
     Private Sub Button_Abrir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_abrir.Click
 
-        ToolStripButton_abrir.Checked = IIf(ToolStripButton_abrir.Checked, False, True)
-        ToolStripButton_pondera.Enabled = IIf(ToolStripButton_abrir.Checked, False, True)
-        ToolStripButton_grafica.Enabled = IIf(ToolStripButton_abrir.Checked, False, True)
-        ToolStripButton_puntos.Enabled = IIf(ToolStripButton_abrir.Checked, False, True)
+        ToolStripButton_abrir.Checked = Not ToolStripButton_abrir.Checked
+        ToolStripButton_pondera.Enabled = Not ToolStripButton_abrir.Checked
+        ToolStripButton_grafica.Enabled = Not ToolStripButton_abrir.Checked
+        ToolStripButton_puntos.Enabled = Not ToolStripButton_abrir.Checked
 
-        GroupBox_Arch_fvu.Visible = IIf(ToolStripButton_abrir.Checked, True, False)
+        GroupBox_Arch_fvu.Visible = ToolStripButton_abrir.Checked
         GroupBoxSismo.Visible = False
         GroupBox_grafica_vul.Visible = False
         GroupBoxVul.Visible = False
@@ -203,9 +203,9 @@ Partial Public Class Formulario
         Proyecto.Text = ""
         ' ComboAmenaza was just set to -1, so this is always False here. The curve combos stay
         ' disabled until a hazard is chosen.
-        ComboCurvas.Enabled = IIf(ToolStripButton_abrir.Checked And ComboAmenaza.SelectedIndex >= 0, True, False)
-        ComboCurvas2.Enabled = IIf(ToolStripButton_abrir.Checked And ComboAmenaza.SelectedIndex >= 0, True, False)
-        ComboAmenaza.Enabled = IIf(ToolStripButton_abrir.Checked, False, True)
+        ComboCurvas.Enabled = ToolStripButton_abrir.Checked And ComboAmenaza.SelectedIndex >= 0
+        ComboCurvas2.Enabled = ToolStripButton_abrir.Checked And ComboAmenaza.SelectedIndex >= 0
+        ComboAmenaza.Enabled = Not ToolStripButton_abrir.Checked
 
     End Sub
     ''' <summary>
@@ -214,19 +214,19 @@ Partial Public Class Formulario
     ''' </summary>
     Private Sub Button_Pondera_Curvas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_pondera.Click
 
-        ToolStripButton_pondera.Checked = IIf(ToolStripButton_pondera.Checked, False, True)
-        GroupBox_grafica_vul.Visible = IIf(ToolStripButton_pondera.Checked, True, False)
+        ToolStripButton_pondera.Checked = Not ToolStripButton_pondera.Checked
+        GroupBox_grafica_vul.Visible = ToolStripButton_pondera.Checked
         ' Moves the chart to a fixed horizontal position next to the file list.
         GroupBox_grafica_vul.Left = 429
 
-        ToolStripButton_abrir.Enabled = IIf(ToolStripButton_pondera.Checked, False, True)
-        ToolStripButton_grafica.Enabled = IIf(ToolStripButton_pondera.Checked, False, True)
-        ToolStripButton_puntos.Enabled = IIf(ToolStripButton_pondera.Checked, False, True)
+        ToolStripButton_abrir.Enabled = Not ToolStripButton_pondera.Checked
+        ToolStripButton_grafica.Enabled = Not ToolStripButton_pondera.Checked
+        ToolStripButton_puntos.Enabled = Not ToolStripButton_pondera.Checked
 
-        GroupBox_List_Archivos.Visible = IIf(ToolStripButton_pondera.Checked, True, False)
-        GroupBox_Arch_fvu.Visible = IIf(ToolStripButton_pondera.Checked, True, False)
+        GroupBox_List_Archivos.Visible = ToolStripButton_pondera.Checked
+        GroupBox_Arch_fvu.Visible = ToolStripButton_pondera.Checked
 
-        GroupBoxVul.Visible = IIf(ToolStripButton_pondera.Checked, True, False)
+        GroupBoxVul.Visible = ToolStripButton_pondera.Checked
         GroupBox_Inunda_fis.Visible = False
         GroupBox_Inunda_hum.Visible = False
         GroupBox_Tephra_fis.Visible = False
@@ -242,9 +242,9 @@ Partial Public Class Formulario
 
         ' This is evaluated before ComboAmenaza is reset below, so it uses the hazard that was
         ' selected before the click.
-        ComboCurvas.Enabled = IIf(Not (ToolStripButton_pondera.Checked) And ComboAmenaza.SelectedIndex >= 0, True, False)
-        ComboCurvas2.Enabled = IIf(Not (ToolStripButton_pondera.Checked) And ComboAmenaza.SelectedIndex >= 0, True, False)
-        ComboAmenaza.Enabled = IIf(Not (ToolStripButton_pondera.Checked), True, False)
+        ComboCurvas.Enabled = Not ToolStripButton_pondera.Checked And ComboAmenaza.SelectedIndex >= 0
+        ComboCurvas2.Enabled = Not ToolStripButton_pondera.Checked And ComboAmenaza.SelectedIndex >= 0
+        ComboAmenaza.Enabled = Not ToolStripButton_pondera.Checked
 
         curva = New CurvaVul()
         Dim Matriz(,) As Double = {{0, 0}, {0, 0}}

@@ -15,12 +15,12 @@ Partial Public Class Formulario
         curva.NoPuntos = CInt(TextBox_NoPuntos.Text)
         curva.delta = CSng(TextBox_delta.Text)
 
-        GroupBoxSismo.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo, True, False)
-        GroupBoxVul.Visible = IIf(curva.TipoAmenaza <> CurvaVul.Tipo_Amenaza.Sismo, True, False)
+        GroupBoxSismo.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo
+        GroupBoxVul.Visible = curva.TipoAmenaza <> CurvaVul.Tipo_Amenaza.Sismo
         GroupBox_grafica_vul.Left = IIf(ComboAmenaza.SelectedIndex = 0 And ToolStripButton_Vul_Fis.Checked, 531, 431)
         GroupBox_vul_puntos.Visible = False
-        GroupBox_Inunda_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion, True, False)
-        GroupBox_vul_fis.Visible = IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos Or curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Lluvia_Cenizas Or curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento Or curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Deslizamiento, True, False)
+        GroupBox_Inunda_fis.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Inundacion
+        GroupBox_vul_fis.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos Or curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Lluvia_Cenizas Or curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento Or curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Deslizamiento
 
         ' The panels are switched before this return so they are correct. Earthquake curves are
         ' not computed until a code level is chosen.
@@ -54,9 +54,9 @@ Partial Public Class Formulario
 
         Label1_1.Visible = True
         ComboCurvas2.Visible = True
-        ComboCurvas2.Enabled = IIf(ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked, False, True)
+        ComboCurvas2.Enabled = Not (ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked)
         ComboCurvas.Visible = False
-        ComboCurvas.Enabled = IIf(ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked, False, True)
+        ComboCurvas.Enabled = Not (ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked)
 
     End Sub
     Private Sub TabControl_Vul_puntos_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabControl_Vul_puntos.SelectedIndexChanged
