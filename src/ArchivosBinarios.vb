@@ -339,8 +339,8 @@ Public Class ArchivosBinarios
         flujo_esc.Seek(64, IO.SeekOrigin.Current)
 
 
-        flujo_esc.Write(CSng(curva.Int_minima))
-        flujo_esc.Write(CSng(curva.delta))
+        flujo_esc.Write(curva.Int_minima)
+        flujo_esc.Write(curva.delta)
         ' CShort throws OverflowException if NoPuntos is outside the Int16 range.
         flujo_esc.Write(CShort(curva.NoPuntos))
 
@@ -507,15 +507,15 @@ Public Class ArchivosBinarios
                         ' UBound on a two-dimensional array returns the upper bound of the first
                         ' dimension, the row index.
                         For ii As Integer = 0 To UBound(c_efectos_del_agua_fis)
-                            flujo_esc.Write(CSng(c_efectos_del_agua_fis(ii, 1)))
-                            flujo_esc.Write(CSng(c_efectos_del_agua_fis(ii, 3)))
+                            flujo_esc.Write(c_efectos_del_agua_fis(ii, 1))
+                            flujo_esc.Write(c_efectos_del_agua_fis(ii, 3))
                         Next
 
                         Dim c_efectos_del_agua_hum(,) As Single = curva.result.Item("curva_capa_vulnerabilidad_hum")
 
                         For ii As Integer = 0 To UBound(c_efectos_del_agua_hum)
-                            flujo_esc.Write(CSng(c_efectos_del_agua_hum(ii, 1)))
-                            flujo_esc.Write(CSng(c_efectos_del_agua_hum(ii, 3)))
+                            flujo_esc.Write(c_efectos_del_agua_hum(ii, 1))
+                            flujo_esc.Write(c_efectos_del_agua_hum(ii, 3))
                         Next
 
                     Case CurvaVul.Tipo_Curva.Daño
@@ -523,16 +523,16 @@ Public Class ArchivosBinarios
                         Dim Daño_material_fis(,) As Single = curva.result.Item("curva_daño_vulnerabilidad_fis")
 
                         For ii As Integer = 0 To UBound(Daño_material_fis)
-                            flujo_esc.Write(CSng(Daño_material_fis(ii, 1)))
-                            flujo_esc.Write(CSng(Daño_material_fis(ii, 3)))
+                            flujo_esc.Write(Daño_material_fis(ii, 1))
+                            flujo_esc.Write(Daño_material_fis(ii, 3))
 
                         Next
 
                         Dim Daño_material_hum(,) As Single = curva.result.Item("curva_daño_vulnerabilidad_hum")
 
                         For ii As Integer = 0 To UBound(Daño_material_hum)
-                            flujo_esc.Write(CSng(Daño_material_hum(ii, 1)))
-                            flujo_esc.Write(CSng(Daño_material_hum(ii, 3)))
+                            flujo_esc.Write(Daño_material_hum(ii, 1))
+                            flujo_esc.Write(Daño_material_hum(ii, 3))
                         Next
 
                     Case CurvaVul.Tipo_Curva.Fragilidad
@@ -541,17 +541,17 @@ Public Class ArchivosBinarios
                         Dim c_efectos_del_agua_fis(,) As Single = curva.result.Item("curva_frag_vulnerabilidad_fis")
 
                         For ii As Integer = 0 To UBound(c_efectos_del_agua_fis)
-                            flujo_esc.Write(CSng(c_efectos_del_agua_fis(ii, 1)))
+                            flujo_esc.Write(c_efectos_del_agua_fis(ii, 1))
                             ' Curves of this type take their second stored value from column 9,
                             ' not column 3.
-                            flujo_esc.Write(CSng(c_efectos_del_agua_fis(ii, 9)))
+                            flujo_esc.Write(c_efectos_del_agua_fis(ii, 9))
                         Next
 
                         Dim c_efectos_del_agua_hum(,) As Single = curva.result.Item("curva_frag_vulnerabilidad_hum")
 
                         For ii As Integer = 0 To UBound(c_efectos_del_agua_hum)
-                            flujo_esc.Write(CSng(c_efectos_del_agua_hum(ii, 1)))
-                            flujo_esc.Write(CSng(c_efectos_del_agua_hum(ii, 9)))
+                            flujo_esc.Write(c_efectos_del_agua_hum(ii, 1))
+                            flujo_esc.Write(c_efectos_del_agua_hum(ii, 9))
                         Next
 
                 End Select
@@ -559,15 +559,15 @@ Public Class ArchivosBinarios
                 Dim puntosFisica(,) As Single = curva.result.Item("vul_fis_inundacion")
 
                 For ii As Integer = 0 To UBound(puntosFisica)
-                    flujo_esc.Write(CSng(puntosFisica(ii, 1)))
-                    flujo_esc.Write(CSng(puntosFisica(ii, 3)))
+                    flujo_esc.Write(puntosFisica(ii, 1))
+                    flujo_esc.Write(puntosFisica(ii, 3))
                 Next
 
                 Dim puntosHumano(,) As Single = curva.result.Item("vul_hum_inundacion")
 
                 For ii As Integer = 0 To UBound(puntosHumano)
-                    flujo_esc.Write(CSng(puntosHumano(ii, 1)))
-                    flujo_esc.Write(CSng(puntosHumano(ii, 3)))
+                    flujo_esc.Write(puntosHumano(ii, 1))
+                    flujo_esc.Write(puntosHumano(ii, 3))
                 Next
 
 
@@ -577,15 +577,15 @@ Public Class ArchivosBinarios
                 Dim puntosFisica(,) As Single = curva.result.Item("vul_fis_viento_flujo")
 
                 For ii As Integer = 0 To UBound(puntosFisica)
-                    flujo_esc.Write(CSng(puntosFisica(ii, 1)))
-                    flujo_esc.Write(CSng(puntosFisica(ii, 3)))
+                    flujo_esc.Write(puntosFisica(ii, 1))
+                    flujo_esc.Write(puntosFisica(ii, 3))
                 Next
 
                 Dim puntosHumano(,) As Single = curva.result.Item("vul_hum_viento_flujo")
 
                 For ii As Integer = 0 To UBound(puntosHumano)
-                    flujo_esc.Write(CSng(puntosHumano(ii, 1)))
-                    flujo_esc.Write(CSng(puntosHumano(ii, 3)))
+                    flujo_esc.Write(puntosHumano(ii, 1))
+                    flujo_esc.Write(puntosHumano(ii, 3))
                 Next
 
 
@@ -593,15 +593,15 @@ Public Class ArchivosBinarios
                 Dim puntosFisica(,) As Single = curva.result.Item("vul_fis_tephra")
 
                 For ii As Integer = 0 To UBound(puntosFisica)
-                    flujo_esc.Write(CSng(puntosFisica(ii, 1)))
-                    flujo_esc.Write(CSng(puntosFisica(ii, 3)))
+                    flujo_esc.Write(puntosFisica(ii, 1))
+                    flujo_esc.Write(puntosFisica(ii, 3))
                 Next
 
                 Dim puntosHumano(,) As Single = curva.result.Item("vul_hum_tephra")
 
                 For ii As Integer = 0 To UBound(puntosHumano)
-                    flujo_esc.Write(CSng(puntosHumano(ii, 1)))
-                    flujo_esc.Write(CSng(puntosHumano(ii, 3)))
+                    flujo_esc.Write(puntosHumano(ii, 1))
+                    flujo_esc.Write(puntosHumano(ii, 3))
                 Next
 
         End Select

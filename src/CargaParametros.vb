@@ -42,8 +42,8 @@ Public Class CargaParametros
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "lamda")), "l")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "miu_" & curva.code)), "m")
         ' The table holds percentages, so 25 becomes 0.25.
-        param.Add(CSng(CDbl((datos.consulta_parametro(directorio & "\" & archivo, Command, "Daño_1_" & curva.code)) / 100)), "Da_p")
-        param.Add(CSng(CDbl((datos.consulta_parametro(directorio & "\" & archivo, Command, "Daño_2_" & curva.code)) / 100)), "Da_u")
+        param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "Daño_1_" & curva.code) / 100), "Da_p")
+        param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "Daño_2_" & curva.code) / 100), "Da_u")
         param.Add(1, "und")
         ' Collection.Add throws on an existing key, so the old set is removed first and a reload
         ' replaces it.
@@ -57,10 +57,10 @@ Public Class CargaParametros
         Command = "SELECT * FROM(SistemasCAPRA) WHERE (((SistemasCAPRA.Cod)=" & Chr(34) & Replace(curva.IdCurva, Chr(34), Chr(34) & Chr(34)) & Chr(34) & "));"
         Dim param As New Collection
         ' Maximum damage is 100 here but 1 in the flood set, so the two sets use different scales.
-        param.Add(CInt(100), "daño_fis_max")
+        param.Add(100, "daño_fis_max")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "miu_fis")), "media_fis")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "beta_fis")), "desviacion_fis")
-        param.Add(CInt(100), "daño_hum_max")
+        param.Add(100, "daño_hum_max")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "miu_hum")), "media_hum")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "beta_hum")), "desviacion_hum")
         If curva.parametros.Contains("param_vul") Then
@@ -85,13 +85,13 @@ Public Class CargaParametros
     Sub carga_parametros_inundacion(ByRef curva As CurvaVul)
         Command = "SELECT * FROM(SistemasCAPRA) WHERE (((SistemasCAPRA.Cod)=" & Chr(34) & Replace(curva.IdCurva, Chr(34), Chr(34) & Chr(34)) & Chr(34) & "));"
         Dim param As New Collection
-        param.Add(CInt(1), "daño_fis_max")
+        param.Add(1, "daño_fis_max")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "N_pisos")), "Npisos")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "Dh")), "Altura_entrepiso")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "Int_med_inun")), "Int_daño")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "Daño_med_inun")), "%_daño")
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "Curv_inun")), "Curv")
-        param.Add(CInt(1), "daño_hum_max")
+        param.Add(1, "daño_hum_max")
         ' These three are fixed values and are not read from the table.
         param.Add(0.4, "AM_Media")
         param.Add(2.8, "AM_desv")
@@ -108,7 +108,7 @@ Public Class CargaParametros
         param.Add(CSng(datos.consulta_parametro(directorio & "\" & archivo, Command, "Curv_viento")), "desv")
         ' Wind gets 1.2 and every other threat type gets 100, not just flow. IIf evaluates both
         ' branches.
-        param.Add(CSng(IIf(curva.TipoAmenaza = TelleLio.CurvaVul.Tipo_Amenaza.Viento, 1.2, 100)), "Densidad_aire_flujo")
+        param.Add(CSng(IIf(curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento, 1.2, 100)), "Densidad_aire_flujo")
         param.Add(2, "Curv")
         param.Add(1, "%_heridos")
         param.Add(1, "%_victimas")

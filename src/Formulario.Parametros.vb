@@ -306,12 +306,12 @@ Partial Public Class Formulario
         Dim param_miranda As New Collection
 
         ' These values are stored as text, unlike param_capa, which converts them with CDbl.
-        param_miranda.Add(CStr(TextBox_Miranda_Npisos.Text), "N_Pisos")
-        param_miranda.Add(CStr(TextBox_Miranda_AltPiso.Text), "Dh")
-        param_miranda.Add(CStr(TextBox_Miranda_alpha.Text), "M-alpha")
-        param_miranda.Add(CStr(TextBox_Miranda_a.Text), "M-a")
-        param_miranda.Add(CStr(TextBox_Miranda_Te.Text), "Te")
-        param_miranda.Add(CStr(TextBox_Miranda_miu.Text), "m")
+        param_miranda.Add(TextBox_Miranda_Npisos.Text, "N_Pisos")
+        param_miranda.Add(TextBox_Miranda_AltPiso.Text, "Dh")
+        param_miranda.Add(TextBox_Miranda_alpha.Text, "M-alpha")
+        param_miranda.Add(TextBox_Miranda_a.Text, "M-a")
+        param_miranda.Add(TextBox_Miranda_Te.Text, "Te")
+        param_miranda.Add(TextBox_Miranda_miu.Text, "m")
 
 
         If curva.parametros.Contains("param_miranda") Then curva.parametros.Remove("param_miranda")
