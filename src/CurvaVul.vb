@@ -500,11 +500,10 @@ Public Class CurvaVul
         curvaResult.descripcion = curvas(1).descripcion
         curvaResult.proyecto = curvas(1).proyecto
         curvaResult.creador = curvas(1).creador
-        curvaResult.fecha = Date.Today.ToShortDateString
+        curvaResult.fecha = Date.Today
         curvaResult.intensidad = curvas(1).intensidad
         curvaResult.unidades = curvas(1).unidades
         curvaResult.Int_minima = curvas(1).Int_minima
-        curvaResult.intensidad = curvas(1).intensidad
         curvaResult.delta = curvas(1).delta
         curvaResult.NoPuntos = curvas(1).NoPuntos
 

@@ -166,7 +166,7 @@ Partial Public Class Formulario
         ' Ajusta_curva reads the bars' Value, which still holds the old position during Scroll.
         scr.Value = e.NewValue
         Dim tcurva As String = nombre_curva_vul()
-        Dim curva_vul(,) As Single = IIf(ToolStripButton_Vul_Fis.Checked, curva.result(tcurva), curva.result(tcurva))
+        Dim curva_vul(,) As Single = curva.result(tcurva)
         Ajusta_curva(curva_vul, scr)
         If curva.result.Contains(tcurva) Then
             curva.result.Remove(tcurva)
@@ -235,7 +235,7 @@ Partial Public Class Formulario
 
     Private Sub Ajusta_desv(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Ajuste_desv.Click
         Dim tcurva As String = nombre_curva_vul()
-        Dim curva_vul(,) As Single = IIf(ToolStripButton_Vul_Fis.Checked, curva.result(tcurva), curva.result(tcurva))
+        Dim curva_vul(,) As Single = curva.result(tcurva)
         Ajusta_desv_curva(curva_vul)
         If curva.result.Contains(tcurva) Then
             curva.result.Remove(tcurva)

@@ -163,14 +163,11 @@ Partial Public Class Formulario
   End Sub
 
   Private Sub Lista_Archivos_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox7.Click
-    Dim pondera As Boolean = True
     ' While the weighting button is disabled, a click loads and shows the curve. Otherwise the
     ' click only queues the file for weighting.
     If Not ToolStripButton_pondera.Enabled Then
       Dim archivo As New ArchivosASCII
       archivo.Lee_archivo(curva, TextBoxDir.Text + ListBox7.SelectedItem)
-      curva.NoPuntos = curva.NoPuntos
-      curva.delta = curva.delta
       ' The stored values are used directly as list indices, so the combo item order must match
       ' the values written in the file.
       ComboBox_Intensidad.SelectedIndex = curva.intensidad
@@ -253,12 +250,10 @@ Partial Public Class Formulario
       Proyecto.Text = curva.proyecto
       Fecha.Value = curva.fecha
     Else 'pondera una curva
-      If ToolStripButton_pondera.Enabled = pondera Then
-        ' A weighting entry is "factor,file name,directory" and starts with factor 0.0.
-        ' Lista_Archivos_Pondera_SelectedIndexChanged splits it back apart by comma position.
-        Dim str As String = "0.0," + ListBox7.SelectedItem + "," + TextBoxDir.Text
-        ListBox_Archivos.Items.Add(str)
-      End If
+      ' A weighting entry is "factor,file name,directory" and starts with factor 0.0.
+      ' Lista_Archivos_Pondera_SelectedIndexChanged splits it back apart by comma position.
+      Dim str As String = "0.0," + ListBox7.SelectedItem + "," + TextBoxDir.Text
+      ListBox_Archivos.Items.Add(str)
 
     End If
   End Sub

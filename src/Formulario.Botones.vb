@@ -55,7 +55,6 @@ Partial Public Class Formulario
     Private Sub Button_Guardar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton_guardar.Click
         Dim archivo As New ArchivosASCII
         Dim arc_pred As String
-        Dim arc_aux As String
         ' Before any curve is computed there is nothing to write.
         If curva.result.Count = 0 Then Exit Sub
         ' Proposed file name is the first letter of the threat type, an underscore, the curve name
@@ -67,11 +66,10 @@ Partial Public Class Formulario
         SaveFileDialog1.FileName = arc_pred
         SaveFileDialog1.InitialDirectory = TextBoxDir.Text
         SaveFileDialog1.ShowDialog()
-        arc_aux = SaveFileDialog1.FileName
         ' A cancelled dialog leaves FileName at arc_pred, so nothing is written; an accepted
         ' dialog returns a full path, which never equals the bare proposed name.
         If Not SaveFileDialog1.FileName = arc_pred Then
-            archivo.Escribe_archivo(curva, arc_aux)
+            archivo.Escribe_archivo(curva, SaveFileDialog1.FileName)
         End If
 
     End Sub
@@ -92,9 +90,7 @@ Partial Public Class Formulario
         Next
         ' When the curves don't match the result is Nothing: curva and the chart keep what they had.
         Dim ponderada As CurvaVul = curva.Cal_Vul_Ponerada(archivos, factor)
-        If IsNothing(ponderada) Then
-
-        Else
+        If Not IsNothing(ponderada) Then
             curva = ponderada
             GraficaVul.ChartData = curva.result.Item("Curv_Vul_Fis")
         End If
@@ -141,7 +137,6 @@ Partial Public Class Formulario
         ToolStripButton_Vul_Fis.Checked = sender.name = "ToolStripButton_Vul_Fis"
         ToolStripButton_Vul_Fis.Enabled = sender.name <> "ToolStripButton_Vul_Fis"
         ToolStripButton_Vul_Hum.Checked = sender.name <> "ToolStripButton_Vul_Fis"
-        ToolStripButton_Vul_Hum.Enabled = sender.name = "ToolStripButton_Vul_Fis"
         ToolStripButton_Vul_Hum.Enabled = sender.name = "ToolStripButton_Vul_Fis"
 
         GroupBoxSismo.Visible = curva.TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo And ToolStripButton_Vul_Fis.Checked And Not ToolStripButton_pondera.Checked And Not curva.TipoCurva = CurvaVul.Tipo_Curva.Por_puntos
@@ -202,8 +197,7 @@ Partial Public Class Formulario
     End Sub
 
     Private Sub ToolStripLabel_Acerca_de_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripLabel_Acerca_de.Click
-        Dim Acercade As System.Windows.Forms.Form = My.Forms.Dialog1
-        Acercade.ShowDialog()
+        My.Forms.Dialog1.ShowDialog()
     End Sub
 
     Private Sub ToolStripButton_ayuda_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton_ayuda.Click

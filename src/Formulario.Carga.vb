@@ -72,7 +72,7 @@ Partial Public Class Formulario
                         Dim regkey As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(archivo, _
                        Microsoft.Win32.RegistryKeyPermissionCheck.Default)
                         ' Guardo la ruta de el archivo ejecutable
-                        regkey.SetValue("Path", ruta & "")
+                        regkey.SetValue("Path", ruta)
                         regkey.Close()
                     End If
                 End If
@@ -154,7 +154,7 @@ Partial Public Class Formulario
         Dim i As Integer
         ' This defaults to the first unit so that "und" always has a value.
         If ComboBox_Capa_und.SelectedIndex = -1 Then ComboBox_Capa_und.SelectedIndex = 0
-        Dim param_capa As Microsoft.VisualBasic.Collection = curva.parametros("param_capa")
+        Dim param_capa As Collection = curva.parametros("param_capa")
         '''''''''''''''''''setea el numero de par metros capacidad a 2 o 3
         If param_capa.Contains("und") Then param_capa.Remove("und")
         param_capa.Add(ComboBox_Capa_und.SelectedIndex, "und")

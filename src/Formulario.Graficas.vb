@@ -190,7 +190,6 @@ Partial Public Class Formulario
         curva = New CurvaVul()
         Dim Matriz(,) As Double = {{0, 0}, {0, 0}}
         GraficaVul.ChartData = Matriz
-        GraficaVul.ChartData = Matriz
         GraficaCapa.ChartData = Matriz
 
         ComboAmenaza.SelectedIndex = -1
@@ -248,7 +247,6 @@ Partial Public Class Formulario
 
         curva = New CurvaVul()
         Dim Matriz(,) As Double = {{0, 0}, {0, 0}}
-        GraficaVul.ChartData = Matriz
         GraficaVul.ChartData = Matriz
         GraficaCapa.ChartData = Matriz
 
