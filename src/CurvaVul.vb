@@ -88,9 +88,8 @@ Public Class CurvaVul
 
         Select Case TipoCurva
 
-            ' Numeric cases match Tipo_Curva: 4 is Vulnerabilidad_1 and 6 is Vulnerabilidad_2. Any
-            ' other curve type leaves both arrays at zero but still stores them.
-            Case 4
+            ' Any other curve type leaves both arrays at zero but still stores them.
+            Case Tipo_Curva.Vulnerabilidad_1
 
                 For i = 0 To NoPuntos - 1
                     ' The axis starts at 0.0001 rather than 0, so the logarithm in the lognormal
@@ -112,7 +111,7 @@ Public Class CurvaVul
 
                 Next
 
-            Case 6
+            Case Tipo_Curva.Vulnerabilidad_2
 
                 ' Starts Excel through COM for NormSDist, so Excel must be installed for this
                 ' branch.

@@ -139,19 +139,19 @@ Partial Public Class Formulario
     Private Function nombre_curva_vul() As String
         Dim tcurva As String = ""
         Select Case curva.TipoCurva
-            Case 4, 6 'curva capa sismo
+            Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.Vulnerabilidad_2
                 tcurva = IIf(ToolStripButton_Vul_Fis.Checked, "curva_vulnerabilidad_fis", "curva_vulnerabilidad_hum")
-            Case 5 ' curva_puntos
+            Case CurvaVul.Tipo_Curva.Por_puntos
                 tcurva = IIf(TabControl_Vul_puntos.SelectedIndex = 0, "Curv_Vul_Fis", "Curv_Vul_Hum")
             Case Else
                 Select Case curva.TipoAmenaza
-                    Case 1
+                    Case CurvaVul.Tipo_Amenaza.Sismo
                         tcurva = IIf(ToolStripButton_Vul_Fis.Checked, "curva_capa_vulnerabilidad_fis", "curva_capa_vulnerabilidad_hum")
-                    Case 2 ' inundaciones
+                    Case CurvaVul.Tipo_Amenaza.Inundacion
                         tcurva = IIf(ToolStripButton_Vul_Fis.Checked, "vul_fis_inundacion", "vul_hum_inundacion")
-                    Case 3, 4  ' flujos de escombros y viento
+                    Case CurvaVul.Tipo_Amenaza.Viento, CurvaVul.Tipo_Amenaza.Flujos_Piroclasticos
                         tcurva = IIf(ToolStripButton_Vul_Fis.Checked, "vul_fis_viento_flujo", "vul_hum_viento_flujo")
-                    Case 5 '  ceniza
+                    Case CurvaVul.Tipo_Amenaza.Lluvia_Cenizas
                         tcurva = IIf(ToolStripButton_Vul_Fis.Checked, "vul_fis_tephra", "vul_hum_tephra")
                 End Select
         End Select

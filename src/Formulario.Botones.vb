@@ -15,8 +15,9 @@ Partial Public Class Formulario
 
             ComboCurvas2.Enabled = ToolStripButton_puntos.Checked And ComboAmenaza.SelectedIndex >= 0
         End If
-        ' 4 sends Button_Vul_Fisica_Click to the chart branch and 5 to the points-tab branch.
-        curva.TipoCurva = IIf(ToolStripButton_grafica.Checked, 4, 5)
+        ' Vulnerabilidad_1 sends Button_Vul_Fisica_Click to the chart branch and Por_puntos to the
+        ' points-tab branch.
+        curva.TipoCurva = IIf(ToolStripButton_grafica.Checked, CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.Por_puntos)
         ' Opening and weighting stay disabled while either chart or points mode is on.
         ToolStripButton_abrir.Enabled = Not (ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked)
         ToolStripButton_pondera.Enabled = Not (ToolStripButton_puntos.Checked Or ToolStripButton_grafica.Checked)
@@ -156,22 +157,22 @@ Partial Public Class Formulario
         ' curva.result, and both Param_Sigma arrays must have index 4, or the call throws even for
         ' the unused one.
         Select Case curva.TipoCurva
-            Case 4, 6
+            Case CurvaVul.Tipo_Curva.Vulnerabilidad_1, CurvaVul.Tipo_Curva.Vulnerabilidad_2
                 GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked, curva.result.Item("curva_vulnerabilidad_fis"), curva.result.Item("curva_vulnerabilidad_hum"))
-            Case 5
+            Case CurvaVul.Tipo_Curva.Por_puntos
                 ' Tab 0 holds physical points, tab 1 human points.
                 TabControl_Vul_puntos.SelectedIndex = IIf(ToolStripButton_Vul_Fis.Checked, 0, 1)
             Case Else
                 Select Case curva.TipoAmenaza
-                    Case 1
+                    Case CurvaVul.Tipo_Amenaza.Sismo
                         GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked, curva.result.Item("curva_capa_vulnerabilidad_fis"), curva.result.Item("curva_capa_vulnerabilidad_hum"))
-                    Case 2
+                    Case CurvaVul.Tipo_Amenaza.Inundacion
                         GroupBoxSismo.Visible = False
                         GroupBoxVul.Visible = True
                         GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked, curva.result.Item("vul_fis_inundacion"), curva.result.Item("vul_hum_inundacion"))
                         TextBox_SigmaE.Text = IIf(ToolStripButton_Vul_Fis.Checked, curva.Param_Sigma_fis(3), curva.Param_Sigma_hum(3))
                         TextBox_SigmaMax.Text = IIf(ToolStripButton_Vul_Fis.Checked, curva.Param_Sigma_fis(4), curva.Param_Sigma_hum(4))
-                    Case 3
+                    Case CurvaVul.Tipo_Amenaza.Viento
                         GroupBoxSismo.Visible = False
                         GroupBoxVul.Visible = True
                         GraficaVul.ChartData = IIf(ToolStripButton_Vul_Fis.Checked, curva.result.Item("vul_fis_viento_flujo"), curva.result.Item("vul_hum_viento_flujo"))
