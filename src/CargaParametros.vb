@@ -13,7 +13,7 @@ Public Class CargaParametros
     Public archivo As String
 #End Region
 #Region "Procedimientos"
-    Sub carag_datos_curva(ByRef curva As CurvaVul)
+    Sub carga_datos_curva(ByRef curva As CurvaVul)
         ' The code is put in a double-quoted literal with inner quotes doubled, so it is read as
         ' one value. An unknown code makes every lookup below throw.
         Command = "SELECT * FROM SistemasCAPRA WHERE (((SistemasCAPRA.Cod)=" & Chr(34) & Replace(curva.IdCurva, Chr(34), Chr(34) & Chr(34)) & Chr(34) & "));"

@@ -424,7 +424,7 @@ Public Class CurvaVul
     ''' so they must add up to 1 to give an average. Returns Nothing after a message when the curves
     ''' differ in intensity, point count, start or step, and Nothing when fewer than two are given.
     ''' </summary>
-    Public Function Cal_Vul_Ponerada(ByVal Archivos() As String, ByVal ponderacion() As Single) As CurvaVul
+    Public Function Cal_Vul_Ponderada(ByVal Archivos() As String, ByVal ponderacion() As Single) As CurvaVul
 
         Dim ArchivoASCII As New ArchivosASCII
         Dim M_Vul_ponderada(,) As Single, M_Vul_ponderada_hum(,) As Single

@@ -175,7 +175,7 @@ Partial Public Class Formulario
         GraficaVul.ChartData = curva_vul
 
         ' Sends a simulated Enter so the point text boxes refresh from the edited curve.
-        TextBox_vul_puntos_TextChanged(curva_vul, New System.Windows.Forms.KeyEventArgs(Keys.Enter))
+        TextBox_vul_puntos_KeyDown(curva_vul, New System.Windows.Forms.KeyEventArgs(Keys.Enter))
     End Sub
 
     ''' <summary>

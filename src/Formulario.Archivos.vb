@@ -135,7 +135,7 @@ Partial Public Class Formulario
     ListBox8.Items.AddRange(listado.CargaListaDir(TextBoxDir.Text))
   End Sub
 
-  Private Sub TexBox_dir_archivo(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxDir.KeyDown
+  Private Sub TextBoxDir_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxDir.KeyDown
     ' Only Enter applies the typed directory, so editing the text does not list folders on every
     ' keystroke.
     If Not e.KeyValue = Keys.Enter Then Exit Sub
@@ -151,7 +151,7 @@ Partial Public Class Formulario
     ListBox7.Enabled = ListBox7.Items(0) <> "Lista Archivos *.fvu"
   End Sub
 
-  Private Sub Lista_Directorios_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox8.Click
+  Private Sub Lista_Directorios_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox8.Click
     ' Descends one level by appending the clicked subfolder. This relies on the text already
     ' ending in "\", and the added "\" keeps that true for the next click.
     TextBoxDir.Text = TextBoxDir.Text + ListBox8.SelectedItem + "\"
@@ -162,7 +162,7 @@ Partial Public Class Formulario
     ListBox7.Enabled = ListBox7.Items(0) <> "Lista Archivos *.fvu"
   End Sub
 
-  Private Sub Lista_Archivos_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox7.Click
+  Private Sub Lista_Archivos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox7.Click
     ' While the weighting button is disabled, a click loads and shows the curve. Otherwise the
     ' click only queues the file for weighting.
     If Not ToolStripButton_pondera.Enabled Then

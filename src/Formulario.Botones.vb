@@ -90,7 +90,7 @@ Partial Public Class Formulario
             factor(i) = item_actual.Substring(0, item_actual.IndexOf(","))
         Next
         ' When the curves don't match the result is Nothing: curva and the chart keep what they had.
-        Dim ponderada As CurvaVul = curva.Cal_Vul_Ponerada(archivos, factor)
+        Dim ponderada As CurvaVul = curva.Cal_Vul_Ponderada(archivos, factor)
         If Not IsNothing(ponderada) Then
             curva = ponderada
             GraficaVul.ChartData = curva.result.Item("Curv_Vul_Fis")

@@ -82,7 +82,7 @@ Partial Public Class Formulario
     End Sub
 
     Private Sub calcula_curvas()
-        cargaparametros.carag_datos_curva(curva)
+        cargaparametros.carga_datos_curva(curva)
         'Cargo los datos que son comunes a todos los tipos de curva
         Nombre_Curva.Text = curva.NombreCurva
         Desc_Curva.Text = curva.descripcion

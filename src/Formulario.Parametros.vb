@@ -1,7 +1,7 @@
 Partial Public Class Formulario
 
 
-    Private Sub Combo_Codigo_curva_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboCurvas2.SelectedIndexChanged
+    Private Sub Combo_Codigo_curva_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboCurvas2.SelectedIndexChanged
 
         If ComboCurvas2.SelectedIndex = -1 Then Exit Sub
 
@@ -71,7 +71,7 @@ Partial Public Class Formulario
         End Select
 
     End Sub
-    Private Sub TextBox_vul_puntos_TextChanged(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox_vul_puntos_NoPuntos.KeyDown, TextBox_vul_puntos_deltaInt.KeyDown, DataGridView_vul_puntos_fis.KeyDown, DataGridView_vul_puntos_hum.KeyDown
+    Private Sub TextBox_vul_puntos_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox_vul_puntos_NoPuntos.KeyDown, TextBox_vul_puntos_deltaInt.KeyDown, DataGridView_vul_puntos_fis.KeyDown, DataGridView_vul_puntos_hum.KeyDown
 
         If e.KeyValue <> Keys.Enter Then Exit Sub
         ' Both boxes must hold text, but non-numeric text still fails at CInt or CSng.
@@ -171,7 +171,7 @@ Partial Public Class Formulario
         End With
 
     End Sub
-    Private Sub TextBox_Pond_Fact_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox_Pond_Fact.LostFocus
+    Private Sub TextBox_Pond_Fact_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox_Pond_Fact.LostFocus
 
         With ListBox_Archivos
 
@@ -346,7 +346,7 @@ Partial Public Class Formulario
         sender.Value = e.NewValue
         actualiza_parametros_Inundacion()
     End Sub
-    Private Sub parametros_Inudacion_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox_Inund_fis_max.KeyDown, TextBox_Inund_hum_max.KeyDown, TextBox_Inund_IntMed.KeyDown, TextBox_Inund_DañoMed.KeyDown, TextBox_Inund_Dh.KeyDown, TextBox_Inund_Npisos.KeyDown
+    Private Sub parametros_Inundacion_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox_Inund_fis_max.KeyDown, TextBox_Inund_hum_max.KeyDown, TextBox_Inund_IntMed.KeyDown, TextBox_Inund_DañoMed.KeyDown, TextBox_Inund_Dh.KeyDown, TextBox_Inund_Npisos.KeyDown
         If e.KeyValue = Keys.Enter Then actualiza_parametros_Inundacion()
     End Sub
     Private Sub actualiza_parametros_Inundacion() Handles Combo_Inunda_unid.SelectedIndexChanged

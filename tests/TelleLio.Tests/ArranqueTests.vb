@@ -36,7 +36,7 @@ Public Class ArranqueTests
     Public Sub CargaParametros_LlevaLaFilaElegidaALaCurva()
         Dim carga As New CargaParametros With {.directorio = CarpetaPrograma, .archivo = "BD_parametros.mdb"}
         Dim curva As New CurvaVul With {.IdCurva = "MR_3P", .code = "M", .TipoAmenaza = CurvaVul.Tipo_Amenaza.Viento}
-        carga.carag_datos_curva(curva)
+        carga.carga_datos_curva(curva)
         Assert.Equal("MR_3P", curva.NombreCurva)
         Assert.StartsWith("Mampostería reforzada Relacion Altura:Baja", curva.descripcion)
         Assert.Equal(New Date(2009, 6, 30), curva.fecha)
@@ -57,7 +57,7 @@ Public Class ArranqueTests
         Assert.Equal(2.5!, curva.parametros("param_ceniza")("desv"))
         ' A code with a quote in it is still read as one value, and an unknown one finds no row.
         curva.IdCurva = "X"" OR ""1""=""1"
-        Assert.Throws(Of IndexOutOfRangeException)(Sub() carga.carag_datos_curva(curva))
+        Assert.Throws(Of IndexOutOfRangeException)(Sub() carga.carga_datos_curva(curva))
     End Sub
 
 End Class

@@ -7,7 +7,7 @@ Public Class CurvaVulTests
     <Fact>
     Public Sub ArchivoBinario_DevuelveLaCurvaDeCapacidad()
         Dim curva As New CurvaVul With {.IdCurva = "MR_3P", .code = "A", .TipoAmenaza = CurvaVul.Tipo_Amenaza.Sismo, .TipoCurva = CurvaVul.Tipo_Curva.Capacidad, .NoPuntos = 10, .delta = 0.5}
-        carga.carag_datos_curva(curva)
+        carga.carga_datos_curva(curva)
         carga.carga_parametros_capacidad(curva)
         carga.carga_parametros_sismo_hum(curva)
         curva.Cal_Capacidad()
