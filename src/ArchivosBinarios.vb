@@ -180,7 +180,7 @@ Public Class ArchivosBinarios
 
                 End Select
 
-            Case CurvaVul.Tipo_Amenaza.inundacion
+            Case CurvaVul.Tipo_Amenaza.Inundacion
 
                 ' Flood uses 8 Singles, 32 of the 64 parameter bytes; the rest is not read.
                 flujo_lec.ReadBytes(328)
@@ -440,7 +440,7 @@ Public Class ArchivosBinarios
                         flujo_esc.Write(CSng(listaSisHum.Item("atrapados")))
                         flujo_esc.Write(CSng(listaSisHum.Item("victimas")))
                 End Select
-            Case CurvaVul.Tipo_Amenaza.inundacion
+            Case CurvaVul.Tipo_Amenaza.Inundacion
 
                 Dim listaParaInund As Collection = curva.parametros.Item("param_inunda")
 
@@ -502,20 +502,20 @@ Public Class ArchivosBinarios
                         ' Writing reads hazard-specific result keys, not the Curv_Vul_Fis and
                         ' Curv_Vul_Hum entries that LeePuntos fills, so these keys must be present
                         ' before writing.
-                        Dim c_efectos_del_agua_fis(,) As Single = curva.result.Item("curva_capa_vulnerabilidad_fis")
+                        Dim puntosFisica(,) As Single = curva.result.Item("curva_capa_vulnerabilidad_fis")
 
                         ' UBound on a two-dimensional array returns the upper bound of the first
                         ' dimension, the row index.
-                        For ii As Integer = 0 To UBound(c_efectos_del_agua_fis)
-                            flujo_esc.Write(c_efectos_del_agua_fis(ii, 1))
-                            flujo_esc.Write(c_efectos_del_agua_fis(ii, 3))
+                        For ii As Integer = 0 To UBound(puntosFisica)
+                            flujo_esc.Write(puntosFisica(ii, 1))
+                            flujo_esc.Write(puntosFisica(ii, 3))
                         Next
 
-                        Dim c_efectos_del_agua_hum(,) As Single = curva.result.Item("curva_capa_vulnerabilidad_hum")
+                        Dim puntosHumano(,) As Single = curva.result.Item("curva_capa_vulnerabilidad_hum")
 
-                        For ii As Integer = 0 To UBound(c_efectos_del_agua_hum)
-                            flujo_esc.Write(c_efectos_del_agua_hum(ii, 1))
-                            flujo_esc.Write(c_efectos_del_agua_hum(ii, 3))
+                        For ii As Integer = 0 To UBound(puntosHumano)
+                            flujo_esc.Write(puntosHumano(ii, 1))
+                            flujo_esc.Write(puntosHumano(ii, 3))
                         Next
 
                     Case CurvaVul.Tipo_Curva.Daño
@@ -538,24 +538,24 @@ Public Class ArchivosBinarios
                     Case CurvaVul.Tipo_Curva.Fragilidad
 
 
-                        Dim c_efectos_del_agua_fis(,) As Single = curva.result.Item("curva_frag_vulnerabilidad_fis")
+                        Dim puntosFisica(,) As Single = curva.result.Item("curva_frag_vulnerabilidad_fis")
 
-                        For ii As Integer = 0 To UBound(c_efectos_del_agua_fis)
-                            flujo_esc.Write(c_efectos_del_agua_fis(ii, 1))
+                        For ii As Integer = 0 To UBound(puntosFisica)
+                            flujo_esc.Write(puntosFisica(ii, 1))
                             ' Curves of this type take their second stored value from column 9,
                             ' not column 3.
-                            flujo_esc.Write(c_efectos_del_agua_fis(ii, 9))
+                            flujo_esc.Write(puntosFisica(ii, 9))
                         Next
 
-                        Dim c_efectos_del_agua_hum(,) As Single = curva.result.Item("curva_frag_vulnerabilidad_hum")
+                        Dim puntosHumano(,) As Single = curva.result.Item("curva_frag_vulnerabilidad_hum")
 
-                        For ii As Integer = 0 To UBound(c_efectos_del_agua_hum)
-                            flujo_esc.Write(c_efectos_del_agua_hum(ii, 1))
-                            flujo_esc.Write(c_efectos_del_agua_hum(ii, 9))
+                        For ii As Integer = 0 To UBound(puntosHumano)
+                            flujo_esc.Write(puntosHumano(ii, 1))
+                            flujo_esc.Write(puntosHumano(ii, 9))
                         Next
 
                 End Select
-            Case CurvaVul.Tipo_Amenaza.inundacion
+            Case CurvaVul.Tipo_Amenaza.Inundacion
                 Dim puntosFisica(,) As Single = curva.result.Item("vul_fis_inundacion")
 
                 For ii As Integer = 0 To UBound(puntosFisica)

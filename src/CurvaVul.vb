@@ -52,7 +52,7 @@ Public Class CurvaVul
         F_InS
     End Enum
 
-    Dim iWorksheetFunction1 As Excel.Application
+    Dim aplicacion_Excel As Excel.Application
 
     Public IdCurva As String
     ' Empty until given, so that a curve made by parameters or by points can be written.
@@ -115,14 +115,14 @@ Public Class CurvaVul
 
                 ' Starts Excel through COM for NormSDist, so Excel must be installed for this
                 ' branch.
-                iWorksheetFunction1 = CreateObject("Excel.Application")
+                aplicacion_Excel = CreateObject("Excel.Application")
 
                 For i = 0 To NoPuntos - 1
                     vul_fis(i, 0) = 0.0001 + i * delta
                     ' Lognormal curve: the standard normal CDF of ln(x/desviacion_fis)/media_fis,
                     ' from the same param_vul keys as Vulnerabilidad_1. The result is 0.5 at x =
                     ' desviacion_fis, and media_fis acts as the log dispersion.
-                    vul_fis(i, 1) = iWorksheetFunction1.NormSDist(1 / param_vul("media_fis") * Math.Log(vul_fis(i, 0) / param_vul("desviacion_fis")))
+                    vul_fis(i, 1) = aplicacion_Excel.NormSDist(1 / param_vul("media_fis") * Math.Log(vul_fis(i, 0) / param_vul("desviacion_fis")))
 
                     vul_fis(i, 2) = vul_fis(i, 0)
                     vul_fis(i, 3) = Cal_Sigma(vul_fis(i, 1), Param_Sigma_fis)
@@ -130,7 +130,7 @@ Public Class CurvaVul
 
                     ' The human curve takes the same form with the _hum keys.
                     vul_hum(i, 0) = vul_fis(i, 0)
-                    vul_hum(i, 1) = iWorksheetFunction1.NormSDist(1 / param_vul("media_hum") * Math.Log(vul_fis(i, 0) / param_vul("desviacion_hum")))
+                    vul_hum(i, 1) = aplicacion_Excel.NormSDist(1 / param_vul("media_hum") * Math.Log(vul_fis(i, 0) / param_vul("desviacion_hum")))
                     vul_hum(i, 2) = vul_hum(i, 0)
                     vul_hum(i, 3) = Cal_Sigma(vul_hum(i, 1), Param_Sigma_hum)
 
@@ -208,7 +208,7 @@ Public Class CurvaVul
 
         For i = 0 To NoPuntos - 1
             Dim y1 As Single
-            Dim rrr() As Double
+            Dim vic_hum() As Double
             Vul_capa_fis(i, 0) = Math.Round(0.0001 + delta * i, 3)
 
 
@@ -221,23 +221,23 @@ Public Class CurvaVul
                 Vul_capa_fis(i, 3) = Cal_Sigma(Vul_capa_fis(i, 1), Param_Sigma_fis)
 
                 ' Only index 0 of the returned pair feeds the human curve.
-                rrr = Cal_sismo_hum(Vul_capa_fis(i, 1), param_sismo) 'calcula los estados de daño en cada punto de la curva de matriz_vul_fis
+                vic_hum = Cal_sismo_hum(Vul_capa_fis(i, 1), param_sismo) 'calcula los estados de daño en cada punto de la curva de matriz_vul_fis
 
                 Vul_capa_hum(i, 0) = Vul_capa_fis(i, 0)
-                Vul_capa_hum(i, 1) = rrr(0)
+                Vul_capa_hum(i, 1) = vic_hum(0)
                 Vul_capa_hum(i, 2) = Vul_capa_hum(i, 0)
-                Vul_capa_hum(i, 3) = Cal_Sigma(rrr(0), Param_Sigma_hum)
+                Vul_capa_hum(i, 3) = Cal_Sigma(vic_hum(0), Param_Sigma_hum)
             Else
                 Vul_capa_fis(i, 1) = Math.Round((1 - Math.Exp(Math.Log(1 - param_capacidad("Da_p")) * (Vul_capa_fis(i, 0) / K3) ^ param_capacidad("Curv2"))) * param_capacidad("Da_u"), 4)
                 Vul_capa_fis(i, 2) = Vul_capa_fis(i, 0)
                 Vul_capa_fis(i, 3) = Cal_Sigma(Vul_capa_fis(i, 1), Param_Sigma_fis)
 
-                rrr = Cal_sismo_hum(Vul_capa_fis(i, 1), param_sismo) 'calcula los estados de daño en cada punto de la curva de matriz_vul_fis
+                vic_hum = Cal_sismo_hum(Vul_capa_fis(i, 1), param_sismo) 'calcula los estados de daño en cada punto de la curva de matriz_vul_fis
 
                 Vul_capa_hum(i, 0) = Vul_capa_fis(i, 0)
-                Vul_capa_hum(i, 1) = rrr(0)
+                Vul_capa_hum(i, 1) = vic_hum(0)
                 Vul_capa_hum(i, 2) = Vul_capa_hum(i, 0)
-                Vul_capa_hum(i, 3) = Cal_Sigma(rrr(0), Param_Sigma_hum)
+                Vul_capa_hum(i, 3) = Cal_Sigma(vic_hum(0), Param_Sigma_hum)
 
             End If
         Next
@@ -353,7 +353,7 @@ Public Class CurvaVul
         Dim param_ceniza As Collection
 
         param_ceniza = parametros("param_ceniza")
-        iWorksheetFunction1 = CreateObject("Excel.Application")
+        aplicacion_Excel = CreateObject("Excel.Application")
 
         intensidad = Tipo_Intensidad.Espesor
 
@@ -527,7 +527,7 @@ Public Class CurvaVul
         Dim r(2), p(4) As Single 'vectores para solución de coeficientes
         Dim v_derivadas(,) As Single
         Dim suma_d, d_acumm, coef_miranda As Single
-        Dim pos As Single
+        Dim deriva_max As Single
         Dim i As Integer
 
         b_alfa = param("M-alpha") : a = param("M-a")
@@ -546,7 +546,7 @@ Public Class CurvaVul
 
         p(3) = (b_alfa ^ 2 * Math.Exp(-a) - a ^ 2 * Math.Exp(-a) - a ^ 3 + a * b_alfa ^ 2 - b_alfa ^ 2) / (a * b_alfa ^ 3 * (a ^ 2 - b_alfa ^ 2)) * (Math.Sinh(b_alfa) / Math.Cosh(b_alfa)) + 1 / (a ^ 2 * (a ^ 2 - b_alfa ^ 2)) - (b_alfa ^ 2 * Math.Exp(-a) + a ^ 2 - b_alfa ^ 2) / (b_alfa ^ 4 * (a ^ 2 - b_alfa ^ 2)) * (1 / Math.Cosh(b_alfa))
 
-        d_acumm = 0 : suma_d = 0 : pos = 0
+        d_acumm = 0 : suma_d = 0 : deriva_max = 0
 
         ReDim v_derivadas(N_Pisos, 4) 'vector para almacenar valores calculados de Sy, d, h/H, derivas y diferencia derivas para calcular coeficientes Miranda
         For i = 0 To N_Pisos
@@ -560,7 +560,7 @@ Public Class CurvaVul
             ' Normalized drift of storey i: the profile difference times N_Pisos.
             If i = 0 Then v_derivadas(i, 4) = 0 Else v_derivadas(i, 4) = (v_derivadas(i, 2) - v_derivadas(i - 1, 2)) * N_Pisos
             suma_d = suma_d + v_derivadas(i, 2) : d_acumm = d_acumm + v_derivadas(i, 3)
-            If pos < v_derivadas(i, 4) Then pos = Math.Round(v_derivadas(i, 4), 3)
+            If deriva_max < v_derivadas(i, 4) Then deriva_max = Math.Round(v_derivadas(i, 4), 3)
         Next
         coef_miranda = Math.Round(suma_d / d_acumm, 3)
 
@@ -584,7 +584,7 @@ Public Class CurvaVul
         parametros("param_miranda").Add(coef_miranda, "b1")
 
         If parametros("param_miranda").Contains("b2") Then parametros("param_miranda").Remove("b2")
-        parametros("param_miranda").Add(pos, "b2")
+        parametros("param_miranda").Add(deriva_max, "b2")
 
         If parametros("param_miranda").Contains("b3") Then parametros("param_miranda").Remove("b3")
         parametros("param_miranda").Add(b3, "b3")
@@ -618,19 +618,19 @@ Public Class CurvaVul
     ''' </summary>
     Sub cambia_intensidad(ByVal vul_fis(,) As Single, vul_hum(,) As Single, ByVal res_int As Tipo_Intensidad)
 
-        Dim fimax, Tma_ad, b1, b2, b3 As Single
+        Dim fimax, Te, b1, b2, b3 As Single
         Dim M_Vul_co(,) As Single
 
-        Dim det As Collection = parametros.Item("param_miranda")
+        Dim param_miranda As Collection = parametros.Item("param_miranda")
 
-        ' Must run before b1, b2 and b3 are read, because it writes them into det.
-        M_Vul_co = Metodo_Miranda(det)
-        Tma_ad = det("Te")
-        b1 = det("b1")
-        b2 = det("b2")
-        b3 = det("b3")
+        ' Must run before b1, b2 and b3 are read, because it writes them into param_miranda.
+        M_Vul_co = Metodo_Miranda(param_miranda)
+        Te = param_miranda("Te")
+        b1 = param_miranda("b1")
+        b2 = param_miranda("b2")
+        b3 = param_miranda("b3")
         ' Factor from Sa in g to Sd in cm for period Te: 981·T²/(4π²). For Te = 1, fimax ≈ 24.85.
-        fimax = 981 * Tma_ad ^ 2 / (4 * Math.PI ^ 2)
+        fimax = 981 * Te ^ 2 / (4 * Math.PI ^ 2)
 
         ' Peak acceleration and velocity inputs are left unchanged, as is any res_int equal to the
         ' current measure.
@@ -704,7 +704,7 @@ Public Class CurvaVul
 
                         For i = 0 To UBound(vul_fis)
                             ' The two factors of 100 cancel: drift = displacement / (N_pisos·Dh).
-                            vul_fis(i, 0) = vul_fis(i, 0) * 100 / (det("N_pisos") * det("Dh") * 100)
+                            vul_fis(i, 0) = vul_fis(i, 0) * 100 / (param_miranda("N_pisos") * param_miranda("Dh") * 100)
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)
@@ -768,7 +768,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.deriva
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * fimax * b1 * 100 / (det("N_pisos") * det("Dh") * 100)
+                            vul_fis(i, 0) = vul_fis(i, 0) * fimax * b1 * 100 / (param_miranda("N_pisos") * param_miranda("Dh") * 100)
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)
@@ -839,7 +839,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.deriva
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * b1 * 100 / (det("N_pisos") * det("Dh") * 100)
+                            vul_fis(i, 0) = vul_fis(i, 0) * b1 * 100 / (param_miranda("N_pisos") * param_miranda("Dh") * 100)
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)
@@ -914,7 +914,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.deriva
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * b1 * b3 * fimax * 100 / (det("N_pisos") * det("Dh") * 100)
+                            vul_fis(i, 0) = vul_fis(i, 0) * b1 * b3 * fimax * 100 / (param_miranda("N_pisos") * param_miranda("Dh") * 100)
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)
@@ -984,7 +984,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.deriva
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * b1 * b3 * 100 / (det("N_pisos") * det("Dh") * 100)
+                            vul_fis(i, 0) = vul_fis(i, 0) * b1 * b3 * 100 / (param_miranda("N_pisos") * param_miranda("Dh") * 100)
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)
@@ -1020,7 +1020,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.g
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * fimax ^ -1 * (det("N_pisos") * det("Dh") * 100) / (b1 * 100)
+                            vul_fis(i, 0) = vul_fis(i, 0) * fimax ^ -1 * (param_miranda("N_pisos") * param_miranda("Dh") * 100) / (b1 * 100)
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)
@@ -1032,7 +1032,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.cm
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * (det("N_pisos") * det("Dh") * 100) / (b1 * 100)
+                            vul_fis(i, 0) = vul_fis(i, 0) * (param_miranda("N_pisos") * param_miranda("Dh") * 100) / (b1 * 100)
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)
@@ -1043,7 +1043,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.g
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * (det("N_pisos") * det("Dh") * 100) * fimax ^ -1 / (b1 * b3 * 100)
+                            vul_fis(i, 0) = vul_fis(i, 0) * (param_miranda("N_pisos") * param_miranda("Dh") * 100) * fimax ^ -1 / (b1 * b3 * 100)
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)
@@ -1055,7 +1055,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.cm
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * (det("N_pisos") * det("Dh") * 100) / (b1 * b3 * 100)
+                            vul_fis(i, 0) = vul_fis(i, 0) * (param_miranda("N_pisos") * param_miranda("Dh") * 100) / (b1 * b3 * 100)
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)
@@ -1067,7 +1067,7 @@ Public Class CurvaVul
                         unidades = Tipo_unidad.cm
 
                         For i = 0 To UBound(vul_fis)
-                            vul_fis(i, 0) = vul_fis(i, 0) * (det("N_pisos") * det("Dh") * 100) / 100
+                            vul_fis(i, 0) = vul_fis(i, 0) * (param_miranda("N_pisos") * param_miranda("Dh") * 100) / 100
                             vul_fis(i, 2) = vul_fis(i, 0)
                             vul_hum(i, 0) = vul_fis(i, 0)
                             vul_hum(i, 2) = vul_fis(i, 0)

@@ -139,34 +139,34 @@ Partial Public Class Formulario
 
             ' Column 2 repeats the intensity from cell 0, pairing it with the value from cell 2,
             ' just as column 0 pairs it with cell 1.
-            Dim Cv1(.Rows.Count - 1, 3) As Single
-            Dim Cv_2(DataGridView_vul_puntos_hum.Rows.Count - 1, 3) As Single
+            Dim Cv_fis(.Rows.Count - 1, 3) As Single
+            Dim Cv_hum(DataGridView_vul_puntos_hum.Rows.Count - 1, 3) As Single
 
             ' A single bound is used for both arrays, which relies on both grids having exactly
             ' NoPuntos rows after the resizing above.
-            For i = 0 To UBound(Cv1)
-                Cv1(i, 0) = .Rows(i).Cells(0).Value
-                Cv1(i, 1) = .Rows(i).Cells(1).Value
-                Cv1(i, 2) = .Rows(i).Cells(0).Value
-                Cv1(i, 3) = .Rows(i).Cells(2).Value
+            For i = 0 To UBound(Cv_fis)
+                Cv_fis(i, 0) = .Rows(i).Cells(0).Value
+                Cv_fis(i, 1) = .Rows(i).Cells(1).Value
+                Cv_fis(i, 2) = .Rows(i).Cells(0).Value
+                Cv_fis(i, 3) = .Rows(i).Cells(2).Value
 
-                Cv_2(i, 0) = DataGridView_vul_puntos_hum.Rows(i).Cells(0).Value
-                Cv_2(i, 1) = DataGridView_vul_puntos_hum.Rows(i).Cells(1).Value
-                Cv_2(i, 2) = DataGridView_vul_puntos_hum.Rows(i).Cells(0).Value
-                Cv_2(i, 3) = DataGridView_vul_puntos_hum.Rows(i).Cells(2).Value
+                Cv_hum(i, 0) = DataGridView_vul_puntos_hum.Rows(i).Cells(0).Value
+                Cv_hum(i, 1) = DataGridView_vul_puntos_hum.Rows(i).Cells(1).Value
+                Cv_hum(i, 2) = DataGridView_vul_puntos_hum.Rows(i).Cells(0).Value
+                Cv_hum(i, 3) = DataGridView_vul_puntos_hum.Rows(i).Cells(2).Value
             Next
 
             ' Collection.Add raises an error on a duplicate key, so the old result is removed
             ' first. The same remove-then-add pattern keeps parametros current elsewhere.
             If curva.result.Contains("Curv_Vul_Fis") Then curva.result.Remove("Curv_Vul_Fis")
-            curva.result.Add(Cv1, "Curv_Vul_Fis")
+            curva.result.Add(Cv_fis, "Curv_Vul_Fis")
 
             If curva.result.Contains("Curv_Vul_Hum") Then curva.result.Remove("Curv_Vul_Hum")
-            curva.result.Add(Cv_2, "Curv_Vul_Hum")
+            curva.result.Add(Cv_hum, "Curv_Vul_Hum")
 
             ' The chart shows the curve for the tab in view. The other curve stays in result for
             ' the tab switch.
-            GraficaVul.ChartData = IIf(TabControl_Vul_puntos.SelectedIndex = 0, Cv1, Cv_2)
+            GraficaVul.ChartData = IIf(TabControl_Vul_puntos.SelectedIndex = 0, Cv_fis, Cv_hum)
 
         End With
 
@@ -227,18 +227,18 @@ Partial Public Class Formulario
 
     Private Sub HScrollBar_Hum_Sismo_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles HScrollBar_Hum_Sismo_med.Scroll, HScrollBar_Hum_Sismo_desv.Scroll, HScrollBar_Hum_Sismo_atrapados.Scroll, HScrollBar_Hum_Sismo_victimas.Scroll
 
-        Dim HScroll_able As HScrollBar = sender
+        Dim hsc As HScrollBar = sender
 
         Dim param_Hum As New Collection
 
         ' During a Scroll event the bar's Value still holds the old position, so the bar being
         ' moved is read from e.NewValue and the others from Value. The median and the last two
         ' bars are scaled by 1/100 (bar at 35 gives 0.35); the deviation bar is scaled by 1/10.
-        param_Hum.Add(IIf(HScroll_able.Name = "HScrollBar_Hum_Sismo_med", e.NewValue / 100, HScrollBar_Hum_Sismo_med.Value / 100), "FC_Media")
-        param_Hum.Add(IIf(HScroll_able.Name = "HScrollBar_Hum_Sismo_desv", e.NewValue / 10, HScrollBar_Hum_Sismo_desv.Value / 10), "FC_Desv")
+        param_Hum.Add(IIf(hsc.Name = "HScrollBar_Hum_Sismo_med", e.NewValue / 100, HScrollBar_Hum_Sismo_med.Value / 100), "FC_Media")
+        param_Hum.Add(IIf(hsc.Name = "HScrollBar_Hum_Sismo_desv", e.NewValue / 10, HScrollBar_Hum_Sismo_desv.Value / 10), "FC_Desv")
 
-        param_Hum.Add(IIf(HScroll_able.Name = "HScrollBar_Hum_Sismo_atrapados", e.NewValue / 100, HScrollBar_Hum_Sismo_atrapados.Value / 100), "atrapados")
-        param_Hum.Add(IIf(HScroll_able.Name = "HScrollBar_Hum_Sismo_victimas", e.NewValue / 100, HScrollBar_Hum_Sismo_victimas.Value / 100), "victimas")
+        param_Hum.Add(IIf(hsc.Name = "HScrollBar_Hum_Sismo_atrapados", e.NewValue / 100, HScrollBar_Hum_Sismo_atrapados.Value / 100), "atrapados")
+        param_Hum.Add(IIf(hsc.Name = "HScrollBar_Hum_Sismo_victimas", e.NewValue / 100, HScrollBar_Hum_Sismo_victimas.Value / 100), "victimas")
 
 
         If curva.parametros.Contains("param_sismo_hum") Then curva.parametros.Remove("param_sismo_hum")
@@ -351,25 +351,25 @@ Partial Public Class Formulario
     End Sub
     Private Sub actualiza_parametros_Inundacion() Handles Combo_Inunda_unid.SelectedIndexChanged
 
-        Dim param_viento As New Collection
+        Dim param_inunda As New Collection
 
         ' The maximum-damage and victims bars are scaled by 1/100 (bar at 75 gives 0.75);
         ' curvature and deviation are scaled by 1/10.
-        param_viento.Add(HScrollBar_Inunda_fis_max.Value / 100, "daño_fis_max")
-        param_viento.Add(CDbl(TextBox_Inund_Npisos.Text), "Npisos")
-        param_viento.Add(CDbl(TextBox_Inund_Dh.Text), "Altura_entrepiso")
+        param_inunda.Add(HScrollBar_Inunda_fis_max.Value / 100, "daño_fis_max")
+        param_inunda.Add(CDbl(TextBox_Inund_Npisos.Text), "Npisos")
+        param_inunda.Add(CDbl(TextBox_Inund_Dh.Text), "Altura_entrepiso")
 
-        param_viento.Add(CDbl(TextBox_Inund_IntMed.Text), "Int_daño")
-        param_viento.Add(CDbl(TextBox_Inund_DañoMed.Text), "%_daño")
-        param_viento.Add(HScrollBar_Inund_Curv.Value / 10, "Curv")
+        param_inunda.Add(CDbl(TextBox_Inund_IntMed.Text), "Int_daño")
+        param_inunda.Add(CDbl(TextBox_Inund_DañoMed.Text), "%_daño")
+        param_inunda.Add(HScrollBar_Inund_Curv.Value / 10, "Curv")
 
-        param_viento.Add(HScrollBar_Inunda_hum_max.Value / 100, "daño_hum_max")
-        param_viento.Add(HScrollBar_Inunda_AM_Med.Value / 100, "AM_Media")
-        param_viento.Add(HScrollBar_Inunda_AM_desv.Value / 10, "AM_desv")
-        param_viento.Add(HScrollBar_Inunda_Vict.Value / 100, "%_victimas")
+        param_inunda.Add(HScrollBar_Inunda_hum_max.Value / 100, "daño_hum_max")
+        param_inunda.Add(HScrollBar_Inunda_AM_Med.Value / 100, "AM_Media")
+        param_inunda.Add(HScrollBar_Inunda_AM_desv.Value / 10, "AM_desv")
+        param_inunda.Add(HScrollBar_Inunda_Vict.Value / 100, "%_victimas")
 
         If curva.parametros.Contains("param_inunda") Then curva.parametros.Remove("param_inunda")
-        curva.parametros.Add(param_viento, "param_inunda")
+        curva.parametros.Add(param_inunda, "param_inunda")
 
         inundacion()
     End Sub
@@ -380,11 +380,11 @@ Partial Public Class Formulario
     ' ################################### vulnerabilidad por viento ####################################
 
     Private Sub HScrollBar_Viento_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles HScrollBar_Flujo_Curv.Scroll, HScrollBar_Viento_Curv.Scroll, HScrollBar_FlujoViento_heridos.Scroll, HScrollBar_FlujoViento_Victimas.Scroll
-        Dim HScroll_able As HScrollBar = sender
-        If e.NewValue + 9 = HScroll_able.Maximum Then HScroll_able.Maximum = e.NewValue + 10
+        Dim hsc As HScrollBar = sender
+        If e.NewValue + 9 = hsc.Maximum Then hsc.Maximum = e.NewValue + 10
         ' The scroll arguments are passed on so the new position is available; the key handler
         ' passes Nothing for both.
-        Actualiza_param_viento_flujo(HScroll_able, e)
+        Actualiza_param_viento_flujo(hsc, e)
     End Sub
     Private Sub parametros_Viento_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox_Flujo_g.KeyDown, TextBox_Flujo_b.KeyDown, TextBox_Flujo_ro.KeyDown, TextBox_Viento_g.KeyDown, TextBox_Viento_b.KeyDown, TextBox_Viento_ro.KeyDown
         If e.KeyValue = Keys.Enter Then Actualiza_param_viento_flujo(Nothing, Nothing)
